@@ -1,0 +1,118 @@
+Imports System.IO
+Imports System.Runtime.InteropServices
+Imports JunkPadII.ToolBar
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Private Sub BindCombo()
+        Dim installedFonts As Drawing.Text.InstalledFontCollection
+        installedFonts = New Drawing.Text.InstalledFontCollection
+
+        Dim font As FontFamily
+        For Each font In installedFonts.Families
+            comFont.Items.Add(font.Name)
+            ' Setting the selection on every pass lets it take hold once that family name has been
+            ' added, and it must match the name exactly.
+            comFont.SelectedItem = "Microsoft Sans Serif"
+            comFontSize.SelectedItem = "8"
+        Next
+    End Sub
+    Private Sub frmMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' End terminates the process at once, and no later closing code runs.
+        If lblTabs.Text = 0 Then     'If there's no tabs, force close the program
+#Disable Warning BC42016 ' Conversion from 'String' to 'Double' implied.
+            End
+        End If
+        Try
+            ' Only the selected tab is asked about. With no tab selected, the Catch below ends the
+            ' program without a prompt.
+            If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = True Then
+                Dim thingy As MsgBoxResult
+                ' MsgBox styles add up as numbers. Question 32 plus Critical 16 gives 48, the
+                ' Exclamation icon, and AbortRetryIgnore 2 plus OkCancel 1 gives 3, YesNoCancel,
+                ' which is why only Yes, No and Cancel are tested below.
+                thingy = MsgBox("Save changes to " & TabControl1.SelectedTab.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "JunkPad")
+                ' No returns without cancelling, so the form closes and the changes are dropped.
+                If thingy = MsgBoxResult.No Then Exit Sub         'If you choose no, do nothing
+                If thingy = MsgBoxResult.Cancel Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
+                If thingy = MsgBoxResult.Yes Then
+                    If openedfile = "" Then
+                        ' Closing is cancelled before the dialog opens, so the form stays open
+                        ' after saving.
+                        e.Cancel = True
+                        frmSave.lblFromSaveBtn.Text = 1                 'Choose which case
+                        frmSave.ShowDialog()
+                    Else
+                        e.Cancel = True
+                        ' Save the file before closing
+                        If openedfile.Contains(".dild") = True Or openedfile.Contains(".rtf") Then
+                            frmSave.comboxEditor.SelectedItem = "Save as rich text file"
+                            frmSave.lblFromSave1.Text = 1
+                            frmSave.ShowDialog()
+                        Else
+                            frmSave.comboxEditor.SelectedItem = "Save as plain text file"
+                            frmSave.lblFromSave1.Text = 1
+                            frmSave.ShowDialog()
+                        End If
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            End
+        End Try
+    End Sub
+
+    Private Sub frmMain_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+        Try
+            If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = True Then
+                TabControl1.SelectedTab.ImageIndex = 1   'if changes have been made, change image on tab
+            End If
+            ' Clearing the text resets Modified, so an emptied tab shows the unchanged image and
+            ' is not offered for saving on close.
+            If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text = "" Then
+                CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
+                TabControl1.SelectedTab.ImageIndex = 0
+            End If
+            Dim Count As String = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength   'count characters
+            lblCharCount.Text = "Characters: " & Count
+            ' A failure while counting words leaves the previous word count shown.
+            Try
+                Count = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text
+                Dim WrdCount As Integer
+                Dim i As Integer
+                Dim mcount As Integer
+                ' LTrim and RTrim strip only spaces, and only spaces count as separators. "one
+                ' two three" gives 2 runs plus 1, three words, but tabs and line breaks do not
+                ' split words.
+                Count = LTrim(Count)
+                Count = RTrim(Count)
+                mcount = Count.Length
+                i = 0
+                WrdCount = 0
+                While i < mcount
+                    If Count.Chars(i) = " " Then
+                        WrdCount = WrdCount + 1
+                        i = i + 1
+                        ' RTrim leaves no trailing space, so every run of spaces ends before
+                        ' mcount and this index stays in range.
+                        While Count.Chars(i) = " "
+                            i = i + 1
+                        End While
+                    Else
+                        i = i + 1
+                    End If
+                End While
+                ' The word count is separators plus one for any non-empty text, and empty text
+                ' stays at 0.
+                If mcount > 0 Then WrdCount = WrdCount + 1
+                lblWords.Text = "Words: " & WrdCount        'count words
+            Catch ex As Exception
+            End Try
+        Catch ex As Exception 'Catch all errors
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,86 @@
+Public Class frmSearch
+    Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+        Dim strFind As String = txtFind.Text
+        ' InStr returns a 1-based position, or 0 when the text is absent, so a nonzero value means
+        ' found.
+        Dim intPosition As String = InStr(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind)
+
+        If strFind = String.Empty Then
+            Exit Sub
+        Else
+            If intPosition Then
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Focus()
+                ' Subtract 1 because SelectionStart is 0-based; a match at InStr position 5 starts
+                ' at index 4.
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart = intPosition - 1
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength = Len(strFind)
+            Else
+                MessageBox.Show(strFind + " wasn't found in this tab.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End If
+        End If
+    End Sub
+    Private Sub btnReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReplace.Click
+        Dim strFind As String = txtFind1.Text
+        Dim intPosition As String = InStr(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind)
+        Dim strReplace As String = txtReplace.Text
+
+        If strFind = String.Empty Then
+            Exit Sub
+        Else
+            ' Only the first occurrence in the tab is replaced, whatever the caret position.
+            If intPosition Then
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Focus()
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart = intPosition - 1
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength = Len(strFind)
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = strReplace
+                MessageBox.Show(strFind + " was replaced with " + strReplace, "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Else
+                MessageBox.Show(strFind + " wasn't found in this tab.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End If
+        End If
+    End Sub
+    ''' <summary>
+    ''' Hiding keeps this form instance and its typed text for the next time it is shown.
+    ''' </summary>
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Hide()
+    End Sub
+    Private Sub btnFindNext_Click(sender As System.Object, e As System.EventArgs) Handles btnFindNext.Click
+        ' SelectionStart is 0-based and InStr is 1-based, so +1 converts and another +1 skips the
+        ' current match. With a match selected at index 4, the search resumes at InStr position 6.
+        Dim intPosition As Integer = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart + 2
+        Dim comparetype As CompareMethod
+
+        If chkMatchCase.Checked = True Then
+            comparetype = CompareMethod.Binary
+        Else
+            comparetype = CompareMethod.Text
+        End If
+
+        intPosition = InStr(intPosition, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, txtFind.Text, comparetype)
+
+        If intPosition = 0 Then
+            MessageBox.Show(txtFind.Text + " wasn't found in this tab.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        Else
+            ' Select takes a 0-based start, hence the -1.
+            CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Select(intPosition - 1, txtFind.Text.Length)
+            CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).ScrollToCaret()
+            frmMain.Focus()
+        End If
+
+
+    End Sub
+    Private Sub btnReplaceAll_Click(sender As Object, e As EventArgs) Handles btnReplaceAll.Click
+        Dim intLocation As Integer
+        Dim intLength As Integer
+        ' Reassigning Rtf replaces the whole content, so the selection is saved here and restored
+        ' afterwards.
+        intLocation = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart
+        intLength = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength
+        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Rtf = Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Rtf, Trim(txtFind1.Text), Trim(txtReplace.Text), 1, -1, CompareMethod.Binary)
+        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart = intLocation
+        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength = intLength
+        frmMain.Focus()
+    End Sub
+End Class

@@ -13,6 +13,11 @@ Partial Public Class frmMain
         startupTab.ContextMenuStrip = cmsMain
 
 
+        ' lblTabs holds the open tab count as text. The + turns it into a number by implicit
+        ' conversion, so this label must always hold a numeric string or every tab check on this
+        ' form throws. It is counted before the page is added, because adding the first page
+        ' raises TabControl1.Selected, which takes a count of 0 for "all tabs are closed".
+        lblTabs.Text = lblTabs.Text + 1
         Me.TabControl1.TabPages.Add(tp)
 
         '---Selects the newly created tabpage---
@@ -21,10 +26,6 @@ Partial Public Class frmMain
         '---Rename new tabpage---
      
         TabControl1.SelectedTab.Text = "unnamed"
-        ' lblTabs holds the open tab count as text. The + turns it into a number by implicit
-        ' conversion, so this label must always hold a numeric string or every tab check on this
-        ' form throws.
-        lblTabs.Text = lblTabs.Text + 1
         Me.Text = "JunkPad II - " & TabControl1.SelectedTab.Text
         TabControl1.SelectedTab.ImageIndex = 0
 

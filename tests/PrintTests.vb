@@ -1,0 +1,24 @@
+Public Class PrintTests
+    <Fact>
+    Public Sub PrintWritesEveryPageOfTheDocument()
+        Dim pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
+        Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf").Length, 0)
+        Run(Sub(main)
+                Box(main).Text = "Printed by JunkPad" & String.Concat(Enumerable.Range(1, 120).Select(Function(i) vbLf & "line " & i))
+                Expect(Sub(f)
+                           Dim print As frmPrint = CType(f, frmPrint)
+                           Assert.StartsWith("Printed by JunkPad" & vbLf & "line 1", print.rtbDoc.Text)
+                           print.btnPrint.PerformClick()
+                           print.btnClose.PerformClick()
+                       End Sub)
+                main.PrintToolStripMenuItem.PerformClick()
+            End Sub)
+        WaitFor(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs, "*.pdf").Length > before)
+        Threading.Thread.Sleep(1000)
+        Dim pdf As String = Directory.GetFiles(pdfs, "*.pdf").OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
+        Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Assert.Contains("Printed by JunkPad", text)
+        Assert.Contains("line 120", text)
+        Assert.Contains(vbFormFeed & "line ", text)
+    End Sub
+End Class

@@ -1,0 +1,136 @@
+Imports System.Collections.ObjectModel
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs a test on a new thread, so that the program's default forms (My.Forms) are new for each
+''' test, and answers the modal dialogs the program opens, in the order a test queues them.
+''' </summary>
+Friend Module Ui
+    <ThreadStatic> Private answers As Queue(Of Action(Of Form))
+    <ThreadStatic> Private seen As List(Of String)
+    <ThreadStatic> Private handled As List(Of Form)
+
+    ''' <summary>The texts of the dialogs that were answered so far.</summary>
+    Friend ReadOnly Property Dialogs As List(Of String)
+        Get
+            Return seen
+        End Get
+    End Property
+
+    Friend ReadOnly Property Forms As Global.JunkPadII.My.MyProject.MyForms
+        Get
+            Return Global.JunkPadII.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Starts frmMain as the program does, with the given command line, and runs the test.</summary>
+    Friend Sub Run(test As Action(Of frmMain), ParamArray args() As String)
+        Dim failure As Exception = Nothing
+        Dim t As New Thread(
+            Sub()
+                answers = New Queue(Of Action(Of Form))
+                seen = New List(Of String)
+                handled = New List(Of Form)
+                Dim tick As New Windows.Forms.Timer With {.Interval = 50}
+                AddHandler tick.Tick, AddressOf Answer
+                tick.Start()
+                Try
+                    GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Global.JunkPadII.My.MyProject.Application, New ReadOnlyCollection(Of String)(args))
+                    Dim main As frmMain = Forms.frmMain
+                    main.Show()
+                    Application.DoEvents()
+                    test(main)
+                Catch ex As Exception
+                    failure = ex
+                Finally
+                    tick.Stop()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        f.Dispose()
+                    Next
+                End Try
+            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not t.Join(120000) Then Throw New TimeoutException("The test did not end.")
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>Queues the answer to the next modal dialog.</summary>
+    Friend Sub Expect(answer As Action(Of Form))
+        answers.Enqueue(answer)
+    End Sub
+
+    ''' <summary>A message box answered with a button.</summary>
+    Friend Sub Reply(result As DialogResult)
+        Expect(Sub(f) f.DialogResult = result)
+    End Sub
+
+    ''' <summary>A file dialog given a file name and accepted.</summary>
+    Friend Sub PickFile(path As String)
+        Expect(Sub(f)
+                   Dim d As Object = Field(f, "owner")
+                   CType(Field(d, "fileNameComboBox"), ComboBox).Text = path
+                   CType(Field(d, "openSaveButton"), Button).PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>A colour dialog given a colour and accepted.</summary>
+    Friend Sub PickColour(colour As Drawing.Color)
+        Expect(Sub(f)
+                   Dim d As Object = Field(f, "owner")
+                   CType(Field(d, "selectedColorPanel"), Panel).BackColor = colour
+                   CType(Field(d, "okButton"), Button).PerformClick()
+               End Sub)
+    End Sub
+
+    Private Function Field(target As Object, name As String) As Object
+        Dim t As Type = target.GetType()
+        While t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            t = t.BaseType
+        End While
+        Return t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    ''' <summary>Pumps messages until the condition holds or a few seconds pass.</summary>
+    Friend Sub WaitFor(condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(5)
+        While Not condition() AndAlso Now < until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    ''' <summary>Raises a mouse event on a toolbar item the way a click with that button does.</summary>
+    Friend Sub MouseUp(item As ToolStripItem, button As MouseButtons)
+        GetType(ToolStripItem).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {New MouseEventArgs(button, 1, 0, 0, 0)})
+    End Sub
+
+    ''' <summary>The text box of the selected tab.</summary>
+    Friend Function Box(main As frmMain) As RichTextBox
+        Return CType(main.TabControl1.SelectedTab.Controls(0), RichTextBox)
+    End Function
+
+    ''' <summary>Writes a file of the given text in a new temporary folder and returns its path.</summary>
+    Friend Function Temp(name As String, text As String) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, name), text)
+        Return Path.Combine(folder, name)
+    End Function
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not handled.Contains(f))
+        If dialog Is Nothing Then Exit Sub
+        handled.Add(dialog)
+        Dim text As Object = If(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), dialog.Text)
+        seen.Add(CStr(text))
+        If answers.Count > 0 Then
+            answers.Dequeue()(dialog)
+        Else
+            dialog.DialogResult = DialogResult.Cancel
+        End If
+    End Sub
+End Module

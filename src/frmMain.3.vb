@@ -303,7 +303,7 @@ Partial Public Class frmMain
         If lblTabs.Text = 256 Then
             lblTabLimit.Visible = True
         End If
-        If lblTabs.Text < 384 Then
+        If lblTabs.Text < 256 Then
             lblTabLimit.Visible = False
         End If
     End Sub

@@ -190,10 +190,10 @@ Partial Public Class frmMain
                         ElseIf SaveQuery = MsgBoxResult.Cancel Then
                             Exit Sub
                         ElseIf SaveQuery = MsgBoxResult.Yes Then
-                            frmSave.Show()
-                            TabControl1.SelectedTab.Dispose()
-                            frmSave.Hide()
-                            lblTabs.Text -= 1
+                            ' In this mode frmSave saves the tab, then removes it and lowers the
+                            ' count itself.
+                            frmSave.lblFromSaveChanges.Text = 1
+                            frmSave.ShowDialog()
                             Me.Text = "JunkPad II - " & TabControl1.SelectedTab.Text
                         End If
                     Else

@@ -27,7 +27,10 @@ Public Class frmPrint
         e.HasMorePages = printFrom < rtbDoc.Text.Length
     End Sub
 
+    ''' <summary>
+    ''' Close, not Hide: under Mono a modal window that hides itself leaves frmMain disabled.
+    ''' </summary>
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -84,11 +84,10 @@ Public Class frmQuickTabs
 
         End If
 
-        ' The box holds the designer default "unnamed" on first load, and the selected tab takes
-        ' whatever text the box has when the dialog opens.
+        ' The box starts with the selected tab's name.
         If frmMain.lblTabs.Text > 0 Then
             Me.txtBoxName.Enabled = True
-            frmMain.TabControl1.SelectedTab.Text = Me.txtBoxName.Text
+            Me.txtBoxName.Text = frmMain.TabControl1.SelectedTab.Text
         End If
 
 
@@ -238,16 +237,16 @@ Public Class frmQuickTabs
 
     Private Sub chkDisableWordWrap_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkDisableWordWrap.CheckedChanged
 
-        ' The box says "Disable", so unchecked means wrap is on. The menu item's check follows
-        ' WordWrap itself, not this box.
+        ' The box says "Disable", so unchecked means wrap is on. The menu's "Disable WordWrap"
+        ' check follows this box.
         If Me.chkDisableWordWrap.Checked = False Then
             CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).WordWrap = True
-            frmMain.DisableWordWrapToolStripMenuItem.Checked = True
+            frmMain.DisableWordWrapToolStripMenuItem.Checked = False
 
 
         Else
             CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).WordWrap = False
-            frmMain.DisableWordWrapToolStripMenuItem.Checked = False
+            frmMain.DisableWordWrapToolStripMenuItem.Checked = True
         End If
     End Sub
 
@@ -269,7 +268,7 @@ Public Class frmQuickTabs
 
     End Sub
 
-    Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
         Me.Hide()
     End Sub
 

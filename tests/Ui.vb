@@ -12,6 +12,7 @@ Friend Module Ui
     <ThreadStatic> Private answers As Queue(Of Action(Of Form))
     <ThreadStatic> Private seen As List(Of String)
     <ThreadStatic> Private handled As List(Of Form)
+    <ThreadStatic> Private answerFailure As Exception
 
     ''' <summary>The texts of the dialogs that were answered so far.</summary>
     Friend ReadOnly Property Dialogs As List(Of String)
@@ -29,11 +30,13 @@ Friend Module Ui
     ''' <summary>Starts frmMain as the program does, with the given command line, and runs the test.</summary>
     Friend Sub Run(test As Action(Of frmMain), ParamArray args() As String)
         Dim failure As Exception = Nothing
+        Dim log As New List(Of String)
         Dim t As New Thread(
             Sub()
                 answers = New Queue(Of Action(Of Form))
-                seen = New List(Of String)
+                seen = log
                 handled = New List(Of Form)
+                answerFailure = Nothing
                 Dim tick As New Windows.Forms.Timer With {.Interval = 50}
                 AddHandler tick.Tick, AddressOf Answer
                 tick.Start()
@@ -46,6 +49,7 @@ Friend Module Ui
                 Catch ex As Exception
                     failure = ex
                 Finally
+                    If answerFailure IsNot Nothing Then failure = answerFailure
                     tick.Stop()
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                         f.Dispose()
@@ -54,7 +58,7 @@ Friend Module Ui
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
-        If Not t.Join(120000) Then Throw New TimeoutException("The test did not end.")
+        If Not t.Join(30000) Then Throw New TimeoutException("The test did not end. Dialogs: " & String.Join(" | ", log))
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -105,7 +109,28 @@ Friend Module Ui
 
     ''' <summary>Raises a mouse event on a toolbar item the way a click with that button does.</summary>
     Friend Sub MouseUp(item As ToolStripItem, button As MouseButtons)
-        GetType(ToolStripItem).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {New MouseEventArgs(button, 1, 0, 0, 0)})
+        ' Under Mono a modal form that hides itself leaves its owner disabled, and a disabled item
+        ' takes no clicks; on Windows the owner is enabled again.
+        item.Owner.FindForm().Enabled = True
+        Raise(item, "OnMouseUp", New MouseEventArgs(button, 1, 0, 0, 0))
+    End Sub
+
+    ''' <summary>Raises an event of a control or item through its protected On method.</summary>
+    Friend Sub Raise(target As Object, method As String, e As EventArgs)
+        Dim t As Type = target.GetType()
+        While t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) Is Nothing
+            t = t.BaseType
+        End While
+        t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>Types the text into a text box as key messages: a character and a key release for each.</summary>
+    Friend Sub Type(box As Control, text As String)
+        Dim wndProc As MethodInfo = box.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each c As Char In text
+            wndProc.Invoke(box, {Message.Create(box.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+            wndProc.Invoke(box, {Message.Create(box.Handle, &H101, New IntPtr(AscW(Char.ToUpper(c))), IntPtr.Zero)})
+        Next
     End Sub
 
     ''' <summary>The text box of the selected tab.</summary>
@@ -121,16 +146,28 @@ Friend Module Ui
         Return Path.Combine(folder, name)
     End Function
 
+    ''' <summary>A dialog that was hidden is answered again when it is shown again.</summary>
+    Private Sub Forget(sender As Object, e As EventArgs)
+        RemoveHandler CType(sender, Form).VisibleChanged, AddressOf Forget
+        handled.Remove(CType(sender, Form))
+    End Sub
+
     Private Sub Answer(sender As Object, e As EventArgs)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not handled.Contains(f))
         If dialog Is Nothing Then Exit Sub
         handled.Add(dialog)
+        AddHandler dialog.VisibleChanged, AddressOf Forget
         Dim text As Object = If(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), dialog.Text)
         seen.Add(CStr(text))
-        If answers.Count > 0 Then
-            answers.Dequeue()(dialog)
-        Else
-            dialog.DialogResult = DialogResult.Cancel
-        End If
+        Dim reply As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Sub(f) Throw New InvalidOperationException("Unexpected dialog: " & CStr(text)))
+        ' Posted, so that a dialog the answer opens runs outside this tick and is answered too.
+        dialog.BeginInvoke(Sub()
+                               Try
+                                   reply(dialog)
+                               Catch ex As Exception
+                                   If answerFailure Is Nothing Then answerFailure = ex
+                                   dialog.Hide()
+                               End Try
+                           End Sub)
     End Sub
 End Module

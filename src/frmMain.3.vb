@@ -45,6 +45,7 @@ Partial Public Class frmMain
             Else
                 Dim sr As StreamReader = File.OpenText(My.Application.CommandLineArgs(0))
                 CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text = sr.ReadToEnd
+                sr.Close()
             End If
 
 

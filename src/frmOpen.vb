@@ -32,7 +32,7 @@ Public Class frmOpen
             myOpenFileDialog.ShowDialog(Me)
 
             Try
-                myOpenFileDialog.OpenFile()
+                myOpenFileDialog.OpenFile().Close()
 
                 ' File.OpenText reads the file as UTF-8, honouring a byte order mark, and
                 ' ReadToEnd loads the whole file into memory at once.
@@ -55,6 +55,7 @@ Public Class frmOpen
                 frmMain.TabControl1.SelectTab(myTabPage)
 
                 DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = sr.ReadToEnd()
+                sr.Close()
 
                 ' "unnamed" must match the designer default of txtboxTabName. Only then does the
                 ' tab take the file name and frmMain.openedfile change; a custom name leaves
@@ -177,11 +178,12 @@ Public Class frmOpen
                     myOpenFileDialog.ShowDialog(Me)
 
                     Try
-                        myOpenFileDialog.OpenFile()
+                        myOpenFileDialog.OpenFile().Close()
 
                         sr = System.IO.File.OpenText(myOpenFileDialog.FileName)
 
                         DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = sr.ReadToEnd()
+                        sr.Close()
 
                         If txtboxTabName.Text = "unnamed" Then
                             frmMain.TabControl1.SelectedTab.Text = myOpenFileDialog.SafeFileName
@@ -262,11 +264,12 @@ Public Class frmOpen
                     ' appears.
                     frmSave.comboxEditor.SelectedItem = "Save as plain text file"
 
+                    ' Set before ShowDialog, so frmSave saves in its save-before-open mode.
+                    frmSave.lblFromOpen.Text = 1
+
                     ' ShowDialog blocks until frmSave closes, so the save step is over before the
                     ' file dialog below appears.
                     frmSave.ShowDialog()
-
-                    frmSave.lblFromOpen.Text = 1
 
                     '------------------------------------------------------------------------------
 
@@ -292,11 +295,12 @@ Public Class frmOpen
                     myOpenFileDialog.ShowDialog(Me)
 
                     Try
-                        myOpenFileDialog.OpenFile()
+                        myOpenFileDialog.OpenFile().Close()
 
                         sr = System.IO.File.OpenText(myOpenFileDialog.FileName)
 
                         DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = sr.ReadToEnd()
+                        sr.Close()
 
                         If txtboxTabName.Text = "unnamed" Then
                             frmMain.TabControl1.SelectedTab.Text = myOpenFileDialog.SafeFileName
@@ -393,11 +397,12 @@ Public Class frmOpen
                 myOpenFileDialog.ShowDialog(Me)
 
                 Try
-                    myOpenFileDialog.OpenFile()
+                    myOpenFileDialog.OpenFile().Close()
 
                     sr = System.IO.File.OpenText(myOpenFileDialog.FileName)
 
                     DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = sr.ReadToEnd()
+                    sr.Close()
 
                     If txtboxTabName.Text = "unnamed" Then
                         frmMain.TabControl1.SelectedTab.Text = myOpenFileDialog.SafeFileName
@@ -633,11 +638,11 @@ Public Class frmOpen
 
                     frmSave.comboxEditor.SelectedItem = "Save as rich text file"
 
+                    frmSave.lblFromOpen.Text = 1
+
                     ' Modal, as in the plain text path, so the save dialog closes before the file
                     ' is picked.
                     frmSave.ShowDialog()
-
-                    frmSave.lblFromOpen.Text = 1
 
                     Try
                         myOpenFileDialog.DefaultExt = "*.dild"
@@ -882,11 +887,12 @@ Public Class frmOpen
             myOpenFileDialog.ShowDialog(Me)
 
             Try
-                myOpenFileDialog.OpenFile()
+                myOpenFileDialog.OpenFile().Close()
 
                 sr = System.IO.File.OpenText(myOpenFileDialog.FileName)
 
                 DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = sr.ReadToEnd()
+                sr.Close()
 
                 ' The append always takes the tab name from the text box, even "unnamed", and
                 ' leaves frmMain.openedfile unchanged.

@@ -36,7 +36,7 @@ Public Class frmSave
 
                     ' RichTextBox.Text separates lines with a bare LF. Each one becomes
                     ' Environment.NewLine, so "a" & vbLf & "b" is written as "a" & vbCrLf & "b".
-                    theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine), RichTextBoxStreamType.PlainText)
+                    theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine))
                     theFile.Flush()
                     theFile.Dispose()
 
@@ -89,7 +89,7 @@ Public Class frmSave
                     Try
                         theFile = File.CreateText(theDialog.FileName)
 
-                        theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine), RichTextBoxStreamType.PlainText)
+                        theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine))
                         theFile.Flush()
                         theFile.Dispose()
 
@@ -149,7 +149,7 @@ Public Class frmSave
                     Try
                         theFile = File.CreateText(theDialog.FileName)
 
-                        theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine), RichTextBoxStreamType.PlainText)
+                        theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine))
                         theFile.Flush()
                         theFile.Dispose()
 
@@ -195,7 +195,7 @@ Public Class frmSave
                         Try
                             theFile = File.CreateText(theDialog.FileName)
 
-                            theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine), RichTextBoxStreamType.PlainText)
+                            theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine))
                             theFile.Flush()
                             theFile.Dispose()
 
@@ -263,7 +263,7 @@ Public Class frmSave
                 If comboxEditor.SelectedItem = "Save as plain text file" Then
                     Dim theFile As StreamWriter
                     theFile = File.CreateText(frmMain.openedfile)
-                    theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine), RichTextBoxStreamType.PlainText)
+                    theFile.Write(Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, vbLf, Environment.NewLine))
                     theFile.Flush()
 
                     CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False

@@ -109,9 +109,6 @@ Friend Module Ui
 
     ''' <summary>Raises a mouse event on a toolbar item the way a click with that button does.</summary>
     Friend Sub MouseUp(item As ToolStripItem, button As MouseButtons)
-        ' Under Mono a modal form that hides itself leaves its owner disabled, and a disabled item
-        ' takes no clicks; on Windows the owner is enabled again.
-        item.Owner.FindForm().Enabled = True
         Raise(item, "OnMouseUp", New MouseEventArgs(button, 1, 0, 0, 0))
     End Sub
 
@@ -146,10 +143,17 @@ Friend Module Ui
         Return Path.Combine(folder, name)
     End Function
 
-    ''' <summary>A dialog that was hidden is answered again when it is shown again.</summary>
+    ''' <summary>
+    ''' A dialog that was hidden is answered again when it is shown again. Under Mono a modal form
+    ''' that hides itself leaves the forms it disabled disabled, where Windows enables them again:
+    ''' that is done here, so that the rest of a test can go on.
+    ''' </summary>
     Private Sub Forget(sender As Object, e As EventArgs)
         RemoveHandler CType(sender, Form).VisibleChanged, AddressOf Forget
         handled.Remove(CType(sender, Form))
+        For Each f As Form In Application.OpenForms
+            If f IsNot sender Then f.Enabled = True
+        Next
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)
@@ -157,17 +161,21 @@ Friend Module Ui
         If dialog Is Nothing Then Exit Sub
         handled.Add(dialog)
         AddHandler dialog.VisibleChanged, AddressOf Forget
-        Dim text As Object = If(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), dialog.Text)
-        seen.Add(CStr(text))
-        Dim reply As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Sub(f) Throw New InvalidOperationException("Unexpected dialog: " & CStr(text)))
         ' Posted, so that a dialog the answer opens runs outside this tick and is answered too.
-        dialog.BeginInvoke(Sub()
-                               Try
-                                   reply(dialog)
-                               Catch ex As Exception
-                                   If answerFailure Is Nothing Then answerFailure = ex
-                                   dialog.Hide()
-                               End Try
-                           End Sub)
+        dialog.BeginInvoke(
+            Sub()
+                ' A form that closed itself while it loaded stays up until the next message under
+                ' Mono: it is no dialog to answer.
+                If CBool(GetType(Form).GetField("closing", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)) Then Exit Sub
+                Dim text As String = CStr(If(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), dialog.Text))
+                seen.Add(text)
+                Try
+                    If answers.Count = 0 Then Throw New InvalidOperationException("Unexpected dialog: " & String.Join(" | ", seen))
+                    answers.Dequeue()(dialog)
+                Catch ex As Exception
+                    If answerFailure Is Nothing Then answerFailure = ex
+                    dialog.Hide()
+                End Try
+            End Sub)
     End Sub
 End Module

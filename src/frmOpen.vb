@@ -857,6 +857,12 @@ Public Class frmOpen
 
                 End Try
 
+                ' Back into Open mode, as the plain text branch does below.
+                lblFromAppend.Text = 0
+                comboxEditor.Enabled = True
+                btnOpen.Visible = True
+                btnAppend.Visible = False
+
                 Me.Hide()
 
             End If
@@ -942,7 +948,7 @@ Public Class frmOpen
             myOpenFileDialog.Dispose()
 
             ' Puts the form back into Open mode before hiding, since Load does not run again for
-            ' this instance. Only the plain text branch does this.
+            ' this instance. The rich text branch above does the same.
             lblFromAppend.Text = 0
             comboxEditor.Enabled = True
             btnOpen.Visible = True

@@ -147,6 +147,7 @@ Public Class FileTests
                 main.btnAppendText.PerformClick()
                 Assert.Contains("rich file", Box(main).Text)
                 Assert.Equal(1, main.TabControl1.SelectedTab.ImageIndex)
+                Assert.Equal("0", Forms.frmOpen.lblFromAppend.Text)
                 Reply(DialogResult.OK)
                 OpenAs("Plain Text", "")
                 PickFile(plain)
@@ -184,7 +185,7 @@ Public Class FileTests
                     Assert.Equal(Path.Combine(folder, name), main.openedfile)
                 Next
             End Sub)
-        Assert.Equal("saved {0} text", File.ReadAllText(Path.Combine(folder, "out.txt")))
+        Assert.Equal(Text.Encoding.UTF8.GetBytes("saved {0} text"), File.ReadAllBytes(Path.Combine(folder, "out.txt")))
         For Each name As String In {"out.dild", "out.rtf"}
             Dim box As New RichTextBox
             box.LoadFile(Path.Combine(folder, name))

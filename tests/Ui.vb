@@ -81,6 +81,14 @@ Friend Module Ui
                End Sub)
     End Sub
 
+    ''' <summary>An InputBox given a text and accepted.</summary>
+    Friend Sub Input(text As String)
+        Expect(Sub(f)
+                   f.Controls.OfType(Of TextBox).Single().Text = text
+                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+               End Sub)
+    End Sub
+
     ''' <summary>A colour dialog given a colour and accepted.</summary>
     Friend Sub PickColour(colour As Drawing.Color)
         Expect(Sub(f)

@@ -152,16 +152,19 @@ Friend Module Ui
     End Function
 
     ''' <summary>
-    ''' A dialog that was hidden is answered again when it is shown again. Under Mono a modal form
-    ''' that hides itself leaves the forms it disabled disabled, where Windows enables them again:
-    ''' that is done here, so that the rest of a test can go on.
+    ''' A dialog that was hidden is answered again when it is shown again. Mono enables the forms
+    ''' that ShowDialog disabled only when the dialog is closed, so a modal form that hides itself
+    ''' leaves them disabled, where Windows enables them again: that is done here, as Mono does on
+    ''' closing, so that the rest of a test can go on.
     ''' </summary>
     Private Sub Forget(sender As Object, e As EventArgs)
         RemoveHandler CType(sender, Form).VisibleChanged, AddressOf Forget
         handled.Remove(CType(sender, Form))
-        For Each f As Form In Application.OpenForms
-            If f IsNot sender Then f.Enabled = True
+        Dim disabled As ArrayList = CType(GetType(Form).GetField("disabled_by_showdialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(sender), ArrayList)
+        For Each f As Form In disabled
+            f.Enabled = True
         Next
+        disabled.Clear()
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)

@@ -13,10 +13,14 @@ Public Class PrintTests
                        End Sub)
                 main.PrintToolStripMenuItem.PerformClick()
             End Sub)
-        WaitFor(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs, "*.pdf").Length > before)
-        Threading.Thread.Sleep(1000)
-        Dim pdf As String = Directory.GetFiles(pdfs, "*.pdf").OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
-        Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        ' cups-pdf writes the PDF a moment after the job is sent.
+        Dim text As String = ""
+        WaitFor(Function()
+                    If Not Directory.Exists(pdfs) OrElse Directory.GetFiles(pdfs, "*.pdf").Length = before Then Return False
+                    Dim pdf As String = Directory.GetFiles(pdfs, "*.pdf").OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
+                    text = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+                    Return text.Contains("line 120")
+                End Function, 60)
         Assert.Contains("Printed by JunkPad", text)
         Assert.Contains("line 120", text)
         Assert.Contains(vbFormFeed & "line ", text)

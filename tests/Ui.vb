@@ -106,9 +106,9 @@ Friend Module Ui
         Return t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
     End Function
 
-    ''' <summary>Pumps messages until the condition holds or a few seconds pass.</summary>
-    Friend Sub WaitFor(condition As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(5)
+    ''' <summary>Pumps messages until the condition holds or the seconds pass.</summary>
+    Friend Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 5)
+        Dim until As Date = Now.AddSeconds(seconds)
         While Not condition() AndAlso Now < until
             Application.DoEvents()
             Thread.Sleep(20)

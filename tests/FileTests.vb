@@ -246,6 +246,17 @@ Public Class FileTests
                 Assert.False(main.Visible)
             End Sub, opened)
         Assert.Equal("unsaved", File.ReadAllText(opened))
+        Dim named As String = Path.Combine(Path.GetDirectoryName(opened), "named.txt")
+        Run(Sub(main)
+                Type(Box(main), "new text")
+                Reply(DialogResult.Yes)
+                SaveAs("Save as plain text file")
+                PickFile(named)
+                main.Close()
+                Assert.True(main.Visible)
+                Assert.Equal(named, main.TabControl1.SelectedTab.Text)
+            End Sub)
+        Assert.Equal("new text", File.ReadAllText(named))
     End Sub
 
     <Fact>

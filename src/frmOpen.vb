@@ -1,5 +1,5 @@
 ''' <summary>
-''' Open dialog for the main editor. It is hidden rather than closed after use, so the instance and
+''' Open dialog for the main editor. Closing a modal form does not dispose it, so the instance and
 ''' its settings survive between uses. lblFromAppend selects between Open mode and Append mode.
 ''' </summary>
 Public Class frmOpen
@@ -129,7 +129,7 @@ Public Class frmOpen
 
             myOpenFileDialog.Dispose()
 
-            Me.Hide()
+            Me.Close()
 
             Exit Sub
         End If
@@ -197,7 +197,7 @@ Public Class frmOpen
                         DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = True
                         frmMain.TabControl1.SelectedTab.ImageIndex = 1
 
-                        Me.Hide()
+                        Me.Close()
                         Exit Sub
                     End Try
 
@@ -312,7 +312,7 @@ Public Class frmOpen
                         DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = True
                         frmMain.TabControl1.SelectedTab.ImageIndex = 1
 
-                        Me.Hide()
+                        Me.Close()
                         Exit Sub
                     End Try
 
@@ -326,7 +326,7 @@ Public Class frmOpen
                     frmMain.TabControl1.SelectedTab.ImageIndex = 5
 
                     myOpenFileDialog.Dispose()
-                    Me.Hide()
+                    Me.Close()
 
                     Try
                         chars = DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text
@@ -452,7 +452,7 @@ Public Class frmOpen
                 End Try
 
                 myOpenFileDialog.Dispose()
-                Me.Hide()
+                Me.Close()
 
                 Exit Sub
             End If
@@ -471,7 +471,7 @@ Public Class frmOpen
                         "Rich Text Files (*.rtf)|*.rtf"
 
             ' And evaluates both tests. On Cancel the result is not OK, so no tab is created, but
-            ' the form is still hidden below.
+            ' the form is still closed below.
             If myOpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK And _
                             myOpenFileDialog.FileName.Length > 0 Then
                 Dim richTextBox1 As New RichTextBox()
@@ -539,7 +539,7 @@ Public Class frmOpen
 
             End If
 
-            Me.Hide()
+            Me.Close()
             myOpenFileDialog.Dispose()
 
             Exit Sub
@@ -617,7 +617,7 @@ Public Class frmOpen
                             End Try
                         End If
 
-                        Me.Hide()
+                        Me.Close()
 
                         myOpenFileDialog.Dispose()
 
@@ -703,7 +703,7 @@ Public Class frmOpen
 
                 myOpenFileDialog.Dispose()
 
-                Me.Hide()
+                Me.Close()
 
                 Exit Sub
             End If
@@ -774,7 +774,7 @@ Public Class frmOpen
                 Exit Sub
             End Try
             myOpenFileDialog.Dispose()
-            Me.Hide()
+            Me.Close()
             Exit Sub
         End If
 
@@ -863,7 +863,7 @@ Public Class frmOpen
                 btnOpen.Visible = True
                 btnAppend.Visible = False
 
-                Me.Hide()
+                Me.Close()
 
             End If
         End If
@@ -947,22 +947,21 @@ Public Class frmOpen
 
             myOpenFileDialog.Dispose()
 
-            ' Puts the form back into Open mode before hiding, since Load does not run again for
-            ' this instance. The rich text branch above does the same.
+            ' Puts the form back into Open mode before closing, since the instance keeps its labels.
+            ' The rich text branch above does the same.
             lblFromAppend.Text = 0
             comboxEditor.Enabled = True
             btnOpen.Visible = True
             btnAppend.Visible = False
 
-            Me.Hide()
+            Me.Close()
 
         End If
     End Sub
 
     ''' <summary>
-    ''' Load runs only when this instance is first shown. The form is hidden and never closed, so a
-    ''' later change of lblFromAppend is not picked up here. For that reason btnAppend_Click
-    ''' restores Open mode itself.
+    ''' Load runs at each showing of this instance, which keeps lblFromAppend between showings. So
+    ''' that the next Open is not in Append mode, btnAppend_Click restores Open mode itself.
     ''' </summary>
     Private Sub frmOpen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' lblFromAppend is a flag label whose text colour matches the form background. "1" means
@@ -999,9 +998,9 @@ Public Class frmOpen
     End Sub
 
     ''' <summary>
-    ''' Hidden, not closed, so the instance and its choices are kept for the next time it is shown.
+    ''' Closed, not disposed, so the instance and its choices are kept for the next time it is shown.
     ''' </summary>
     Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -269,7 +269,7 @@ Public Class frmQuickTabs
     End Sub
 
     Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub radIcon1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles radIcon1.CheckedChanged

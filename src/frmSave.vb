@@ -9,9 +9,9 @@ Imports System.IO
 Public Class frmSave
 
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
-        ' Hide keeps this instance and its flag labels, so Back does not cancel a pending close or
+        ' Close keeps this instance and its flag labels, so Back does not cancel a pending close or
         ' quit mode.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -51,7 +51,7 @@ Public Class frmSave
                     frmMain.TabControl1.SelectedTab.ImageIndex = 3
 
 
-                    Me.Hide()
+                    Me.Close()
 
                 Catch ex As ArgumentException
 
@@ -75,7 +75,7 @@ Public Class frmSave
                     frmMain.TabControl1.SelectedTab.ImageIndex = 3
                     frmMain.openedfile = SaveFileDialog1.FileName
                     SaveFileDialog1.Dispose()
-                    Me.Hide()
+                    Me.Close()
                 End If
             End If
         Else
@@ -105,7 +105,7 @@ Public Class frmSave
                         ' save.
                         lblFromSaveChanges.Text = 0
 
-                        Me.Hide()
+                        Me.Close()
 
                     Catch ex As ArgumentException
 
@@ -129,7 +129,7 @@ Public Class frmSave
                         frmMain.lblTabs.Text = (frmMain.lblTabs.Text - 1)
                         lblFromSaveChanges.Text = 0
 
-                        Me.Hide()
+                        Me.Close()
                     End If
                     ' Exit Sub keeps the lblFromOpen block below from running after a
                     ' save-before-close.
@@ -153,11 +153,11 @@ Public Class frmSave
                         theFile.Flush()
                         theFile.Dispose()
 
-                        ' The flag is cleared before Hide, because the hidden form keeps its label
+                        ' The flag is cleared before Close, because the closed form keeps its label
                         ' values for the next showing.
                         lblFromOpen.Text = 0
 
-                        Me.Hide()
+                        Me.Close()
                         theDialog.Dispose()
                         MessageBox.Show("Saved file successfully!", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Catch ex As ArgumentException
@@ -177,7 +177,7 @@ Public Class frmSave
                     If SaveFileDialog1.ShowDialog() = DialogResult.OK And SaveFileDialog1.FileName.Length > 0 Then
                         CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName)
                         lblFromOpen.Text = 0
-                        Me.Hide()
+                        Me.Close()
                         SaveFileDialog1.Dispose()
                     End If
                 End If
@@ -257,7 +257,7 @@ Public Class frmSave
                 CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(frmMain.openedfile)
                 CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
                 frmMain.TabControl1.SelectedTab.ImageIndex = 3
-                Me.Hide()
+                Me.Close()
             End If
             Try
                 If comboxEditor.SelectedItem = "Save as plain text file" Then
@@ -269,7 +269,7 @@ Public Class frmSave
                     CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
                     frmMain.TabControl1.SelectedTab.ImageIndex = 3
                     theFile.Dispose()
-                    Me.Hide()
+                    Me.Close()
                 End If
             Catch invalidIOException As IOException
                 MessageBox.Show("An error occured while saving the file: Maybe another program is using the file, or the drive it was located on was removed. Try saving it again.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -37,6 +37,7 @@ Public Class FileTests
                 Assert.Equal("Characters: 17", main.lblCharCount.Text)
                 Assert.Equal("Words: 2", main.lblWords.Text)
                 Assert.Equal(5, main.TabControl1.SelectedTab.ImageIndex)
+                Assert.True(main.Enabled)
             End Sub)
     End Sub
 
@@ -148,6 +149,7 @@ Public Class FileTests
                 Assert.Contains("rich file", Box(main).Text)
                 Assert.Equal(1, main.TabControl1.SelectedTab.ImageIndex)
                 Assert.Equal("0", Forms.frmOpen.lblFromAppend.Text)
+                Assert.True(main.Enabled)
                 Reply(DialogResult.OK)
                 OpenAs("Plain Text", "")
                 PickFile(plain)
@@ -178,6 +180,7 @@ Public Class FileTests
                 Assert.Equal(Path.Combine(folder, "out.txt"), main.openedfile)
                 Assert.Equal(3, main.TabControl1.SelectedTab.ImageIndex)
                 Assert.False(Box(main).Modified)
+                Assert.True(main.Enabled)
                 For Each name As String In {"out.dild", "out.rtf"}
                     SaveAs("Save as rich text file")
                     PickFile(Path.Combine(folder, name))
@@ -209,6 +212,7 @@ Public Class FileTests
                 Assert.Equal(3, main.TabControl1.SelectedTab.ImageIndex)
                 Assert.False(Box(main).Modified)
                 Assert.Empty(Dialogs)
+                Assert.True(main.Enabled)
             End Sub, plain)
         Assert.Equal("old more again", File.ReadAllText(plain))
         Run(Sub(main)
@@ -224,6 +228,7 @@ Public Class FileTests
                 PickFile(Path.Combine(folder, "first.txt"))
                 main.SaveToolStripMenuItem.PerformClick()
                 Assert.Equal("Save File", Dialogs(0))
+                Assert.True(main.Enabled)
             End Sub)
         Assert.Equal("no file yet", File.ReadAllText(Path.Combine(folder, "first.txt")))
     End Sub

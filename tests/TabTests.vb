@@ -45,6 +45,7 @@ Public Class TabTests
                                CType(f, frmQuickTabs).btnBack.PerformClick()
                            End Sub)
                     item.PerformClick()
+                    Assert.True(main.Enabled)
                 Next
                 Assert.Equal(2, Dialogs.Count)
                 Assert.Equal(1, main.TabControl1.TabCount)
@@ -63,6 +64,7 @@ Public Class TabTests
                 Raise(main.TabControl1, "OnDoubleClick", EventArgs.Empty)
                 Assert.Equal("notes", main.TabControl1.SelectedTab.Text)
                 Assert.Equal("JunkPad II - notes", main.Text)
+                Assert.True(main.Enabled)
             End Sub)
     End Sub
 

@@ -151,20 +151,10 @@ Friend Module Ui
         Return Path.Combine(folder, name)
     End Function
 
-    ''' <summary>
-    ''' A dialog that was hidden is answered again when it is shown again. Mono enables the forms
-    ''' that ShowDialog disabled only when the dialog is closed, so a modal form that hides itself
-    ''' leaves them disabled, where Windows enables them again: that is done here, as Mono does on
-    ''' closing, so that the rest of a test can go on.
-    ''' </summary>
+    ''' <summary>A dialog that was closed is answered again when it is shown again.</summary>
     Private Sub Forget(sender As Object, e As EventArgs)
         RemoveHandler CType(sender, Form).VisibleChanged, AddressOf Forget
         handled.Remove(CType(sender, Form))
-        Dim disabled As ArrayList = CType(GetType(Form).GetField("disabled_by_showdialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(sender), ArrayList)
-        For Each f As Form In disabled
-            f.Enabled = True
-        Next
-        disabled.Clear()
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)

@@ -66,9 +66,10 @@ Public Class frmSave
                 SaveFileDialog1.DefaultExt = "*.dild"
                 SaveFileDialog1.Filter = "DILD Files (*.dild)|*.dild|Rich Text Files (*.rtf)|*.rtf"
                 ' Cancel or an empty name skips everything, and the form stays open.
-                ' SaveFile(path) always writes RTF, whichever extension is chosen.
+                ' The stream type is given, so RTF is written whichever extension is chosen (Mono
+                ' would pick plain text for anything but .rtf).
                 If SaveFileDialog1.ShowDialog() = DialogResult.OK And SaveFileDialog1.FileName.Length > 0 Then
-                    CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName)
+                    CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.RichText)
                     frmMain.TabControl1.SelectedTab.Text = SaveFileDialog1.FileName
                     frmMain.Text = "JunkPad II - " & frmMain.TabControl1.SelectedTab.Text
                     CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
@@ -121,7 +122,7 @@ Public Class frmSave
                     SaveFileDialog1.DefaultExt = "*.dild"
                     SaveFileDialog1.Filter = "DILD Files (*.dild)|*.dild|Rich Text Files (*.rtf)|*.rtf"
                     If SaveFileDialog1.ShowDialog() = DialogResult.OK And SaveFileDialog1.FileName.Length > 0 Then
-                        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName)
+                        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.RichText)
                         frmMain.TabControl1.SelectedTab.Text = SaveFileDialog1.FileName
                         SaveFileDialog1.Dispose()
                         ' This removes the same tab whose title was set on the line above.
@@ -175,7 +176,7 @@ Public Class frmSave
                     SaveFileDialog1.DefaultExt = "*.dild"
                     SaveFileDialog1.Filter = "DILD Files (*.dild)|*.dild|Rich Text Files (*.rtf)|*.rtf"
                     If SaveFileDialog1.ShowDialog() = DialogResult.OK And SaveFileDialog1.FileName.Length > 0 Then
-                        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName)
+                        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.RichText)
                         lblFromOpen.Text = 0
                         Me.Close()
                         SaveFileDialog1.Dispose()
@@ -222,7 +223,7 @@ Public Class frmSave
                         SaveFileDialog1.DefaultExt = "*.dild"
                         SaveFileDialog1.Filter = "DILD Files (*.dild)|*.dild|Rich Text Files (*.rtf)|*.rtf"
                         If SaveFileDialog1.ShowDialog() = DialogResult.OK And SaveFileDialog1.FileName.Length > 0 Then
-                            CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName)
+                            CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.RichText)
                             SaveFileDialog1.Dispose()
                             End
                         End If
@@ -252,9 +253,9 @@ Public Class frmSave
     Private Sub frmSave_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If lblFromSave1.Text = 1 Then
             If comboxEditor.SelectedItem = "Save as rich text file" Then
-                ' SaveFile with only a path writes RTF. Execution then goes on into the Try below,
+                ' SaveFile writes RTF to any name. Execution then goes on into the Try below,
                 ' where the plain text test is false.
-                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(frmMain.openedfile)
+                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(frmMain.openedfile, RichTextBoxStreamType.RichText)
                 CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
                 frmMain.TabControl1.SelectedTab.ImageIndex = 3
                 Me.Close()

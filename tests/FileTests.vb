@@ -190,18 +190,19 @@ Public Class FileTests
             End Sub)
         Assert.Equal(Text.Encoding.UTF8.GetBytes("saved {0} text"), File.ReadAllBytes(Path.Combine(folder, "out.txt")))
         For Each name As String In {"out.dild", "out.rtf"}
+            Assert.StartsWith("{\rtf", File.ReadAllText(Path.Combine(folder, name)))
             Dim box As New RichTextBox
             box.LoadFile(Path.Combine(folder, name))
-            Assert.Matches("^saved {?0}? text", box.Text)
+            ' Mono's RTF writer escapes "{" but not "}", which is then lost on loading.
+            Assert.Matches("^saved \{0\}? text", box.Text)
+            box.Select(6, 2)
+            Assert.True(box.SelectionFont.Bold)
         Next
-        ' Mono's SaveFile writes RTF only to a name ending in .rtf, and plain text to a .dild.
-        Assert.Contains("\b", File.ReadAllText(Path.Combine(folder, "out.rtf")))
     End Sub
 
     <Fact>
     Public Sub SaveWritesToTheOpenedFileInItsFormat()
         Dim plain As String = Temp("keep.txt", "old")
-        Dim rich As String = Temp("keep.rtf", Rtf)
         Dim folder As String = Path.GetDirectoryName(Temp("x", ""))
         Run(Sub(main)
                 Box(main).SelectionStart = Box(main).TextLength
@@ -215,13 +216,16 @@ Public Class FileTests
                 Assert.True(main.Enabled)
             End Sub, plain)
         Assert.Equal("old more again", File.ReadAllText(plain))
-        Run(Sub(main)
-                Box(main).SelectionStart = Box(main).TextLength
-                Type(Box(main), "!")
-                main.SaveToolStripMenuItem.PerformClick()
-            End Sub, rich)
-        Assert.StartsWith("{\rtf", File.ReadAllText(rich))
-        Assert.Contains("!", File.ReadAllText(rich))
+        For Each name As String In {"keep.rtf", "keep.dild"}
+            Dim rich As String = Temp(name, Rtf)
+            Run(Sub(main)
+                    Box(main).SelectionStart = Box(main).TextLength
+                    Type(Box(main), "!")
+                    main.SaveToolStripMenuItem.PerformClick()
+                End Sub, rich)
+            Assert.StartsWith("{\rtf", File.ReadAllText(rich))
+            Assert.Contains("!", File.ReadAllText(rich))
+        Next
         Run(Sub(main)
                 Type(Box(main), "no file yet")
                 SaveAs("Save as plain text file")

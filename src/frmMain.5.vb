@@ -159,6 +159,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnCloseTab_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnCloseTab.MouseUp
+        ' Focus on the TabControl first: Mono throws when the page removed holds the focused box.
+        TabControl1.Focus()
         If e.Button = Windows.Forms.MouseButtons.Left Then
             'Close the current tab
             If lblTabs.Text = 0 Then

@@ -142,6 +142,8 @@ Public Class TabTests
     Public Sub ClosingAnUnmodifiedTabAsksNothing()
         Run(Sub(main)
                 main.btnNew.PerformClick()
+                ' The cursor in the box, as it nearly always is when a user closes a tab.
+                Assert.True(Box(main).Focus())
                 MouseUp(main.btnCloseTab, MouseButtons.Left)
                 Assert.Equal(1, main.TabControl1.TabCount)
                 Assert.Equal("1", main.lblTabs.Text)
@@ -182,6 +184,7 @@ Public Class TabTests
                 Reply(DialogResult.No)
                 MouseUp(main.btnCloseTab, MouseButtons.Right)
                 Assert.Equal(3, main.TabControl1.TabCount)
+                Assert.True(Box(main).Focus())
                 Reply(DialogResult.Yes)
                 MouseUp(main.btnCloseTab, MouseButtons.Right)
                 Assert.Equal(0, main.TabControl1.TabCount)

@@ -16,14 +16,25 @@ Public Class frmPrint
 
     ''' <summary>
     ''' Draws as much of the text as fits on the page, and asks for another page while text is left.
+    ''' One line is measured and drawn at a time, so what is counted as printed is what is drawn.
     ''' </summary>
     Private Sub docPrint_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles docPrint.PrintPage
         Dim chars As Integer
         Dim lines As Integer
-        Dim rest As String = rtbDoc.Text.Substring(printFrom)
-        e.Graphics.MeasureString(rest, rtbDoc.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, chars, lines)
-        e.Graphics.DrawString(rest, rtbDoc.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
-        printFrom += chars
+        ' In points, the unit Mono draws in whatever PageUnit says; the margins are in 1/100 inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim area As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        Dim lineHeight As Single = rtbDoc.Font.GetHeight(e.Graphics)
+        Dim y As Single = area.Top
+        While y + lineHeight <= area.Bottom And printFrom < rtbDoc.Text.Length
+            Dim rest As String = rtbDoc.Text.Substring(printFrom)
+            ' The box is one line high in 1/100 inch: one line in points fits in it, and Mono
+            ' measures in 1/100 inch whatever the unit.
+            e.Graphics.MeasureString(rest, rtbDoc.Font, New SizeF(area.Width, rtbDoc.Font.GetHeight(100)), StringFormat.GenericTypographic, chars, lines)
+            e.Graphics.DrawString(rest.Substring(0, chars), rtbDoc.Font, Brushes.Black, area.Left, y, StringFormat.GenericTypographic)
+            printFrom += chars
+            y += lineHeight
+        End While
         e.HasMorePages = printFrom < rtbDoc.Text.Length
     End Sub
 

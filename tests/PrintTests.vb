@@ -22,7 +22,8 @@ Public Class PrintTests
                     Return text.Contains("line 120")
                 End Function, 60)
         Assert.Contains("Printed by JunkPad", text)
-        Assert.Contains("line 120", text)
+        ' Every line once, in order, across the pages.
+        Assert.Equal(Enumerable.Range(1, 120), Regex.Matches(text, "line (\d+)").Cast(Of Match).Select(Function(m) CInt(m.Groups(1).Value)))
         Assert.Contains(vbFormFeed & "line ", text)
     End Sub
 End Class

@@ -94,10 +94,6 @@ Public Class frmQuickTabs
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btnCloneTab.Click
-        ' Read before any new tab is selected, because SelectedTab changes to the clone further
-        ' down.
-        Dim tabname As String = frmMain.TabControl1.SelectedTab.Text
-
         If frmMain.lblTabs.Text = 0 Then
             MessageBox.Show( _
         "You can't duplicate an non-existant tab!", _
@@ -111,6 +107,10 @@ Public Class frmQuickTabs
        "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+
+        ' Read before any new tab is selected, because SelectedTab changes to the clone further
+        ' down.
+        Dim tabname As String = frmMain.TabControl1.SelectedTab.Text
 
         Try
             ' The source text is selected and copied so the clone can be filled by pasting. This

@@ -105,6 +105,17 @@ Public Class TabTests
                 main.btnRename.PerformClick()
                 Assert.Equal({"first", "first", "made"}, main.TabControl1.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
                 Assert.Equal("3", main.lblTabs.Text)
+                ' With no tab open, Clone Tab says so and adds none.
+                Reply(DialogResult.Yes)
+                MouseUp(main.btnCloseTab, MouseButtons.Right)
+                Expect(Sub(f)
+                           Reply(DialogResult.OK)
+                           CType(f, frmQuickTabs).btnCloneTab.PerformClick()
+                           CType(f, frmQuickTabs).btnBack.PerformClick()
+                       End Sub)
+                main.NewToolStripMenuItem.PerformClick()
+                Assert.Equal(0, main.TabControl1.TabCount)
+                Assert.Equal("You can't duplicate an non-existant tab!", Dialogs.Last())
             End Sub)
     End Sub
 

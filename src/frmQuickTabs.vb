@@ -81,12 +81,14 @@ Public Class frmQuickTabs
 
         If frmMain.lblTabs.Text = 0 Then
             Me.txtBoxName.Enabled = False
+            Me.chkDisableWordWrap.Enabled = False
 
         End If
 
         ' The box starts with the selected tab's name.
         If frmMain.lblTabs.Text > 0 Then
             Me.txtBoxName.Enabled = True
+            Me.chkDisableWordWrap.Enabled = True
             Me.txtBoxName.Text = frmMain.TabControl1.SelectedTab.Text
         End If
 

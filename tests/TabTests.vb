@@ -109,6 +109,7 @@ Public Class TabTests
                 Reply(DialogResult.Yes)
                 MouseUp(main.btnCloseTab, MouseButtons.Right)
                 Expect(Sub(f)
+                           Assert.False(CType(f, frmQuickTabs).chkDisableWordWrap.Enabled)
                            Reply(DialogResult.OK)
                            CType(f, frmQuickTabs).btnCloneTab.PerformClick()
                            CType(f, frmQuickTabs).btnBack.PerformClick()
@@ -116,6 +117,13 @@ Public Class TabTests
                 main.NewToolStripMenuItem.PerformClick()
                 Assert.Equal(0, main.TabControl1.TabCount)
                 Assert.Equal("You can't duplicate an non-existant tab!", Dialogs.Last())
+                Reply(DialogResult.OK)
+                main.btnNew.PerformClick()
+                Expect(Sub(f)
+                           Assert.True(CType(f, frmQuickTabs).chkDisableWordWrap.Enabled)
+                           CType(f, frmQuickTabs).btnBack.PerformClick()
+                       End Sub)
+                main.NewToolStripMenuItem.PerformClick()
             End Sub)
     End Sub
 

@@ -142,6 +142,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        frmOpen.lblFromAppend.Text = 0
         frmOpen.ShowDialog()
     End Sub
 

@@ -916,6 +916,7 @@ Public Class frmOpen
                 DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Paste()
 
                 chars = DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength
+                frmMain.lblCharCount.Text = "Characters: " & chars
 
                 Try
                     chars = DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text
@@ -961,7 +962,7 @@ Public Class frmOpen
 
     ''' <summary>
     ''' Load runs at each showing of this instance, which keeps lblFromAppend between showings. So
-    ''' that the next Open is not in Append mode, btnAppend_Click restores Open mode itself.
+    ''' that the next Open is not in Append mode, File > Open sets it to 0 before ShowDialog.
     ''' </summary>
     Private Sub frmOpen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' lblFromAppend is a flag label whose text colour matches the form background. "1" means

@@ -58,6 +58,8 @@ Partial Public Class frmMain
                             frmSave.lblFromSave1.Text = 1
                             frmSave.ShowDialog()
                         End If
+                        ' frmSave ends in its own Load here, and Mono then leaves no control with the keys.
+                        TabControl1.SelectedTab.Controls(0).Focus()
                     End If
                 End If
             End If

@@ -156,13 +156,23 @@ Public Class FileTests
                 main.AppendToDocumentToolStripMenuItem.PerformClick()
                 Assert.Contains("added plain", Box(main).Text)
                 Assert.Contains(Dialogs, Function(d) d.StartsWith("That you can just press the icon"))
-                Box(main).Text = ""
+                Box(main).Text = "hello"
                 OpenAs("Plain Text", "")
                 PickFile(plain)
                 main.AppendTextToolStripMenuItem.PerformClick()
                 Assert.Contains("added plain", Box(main).Text)
+                Assert.Equal("Characters: " & Box(main).TextLength, main.lblCharCount.Text)
                 Assert.True(Box(main).Modified)
                 Assert.Equal(1, main.TabControl1.TabCount)
+                ' An Append backed out of leaves File > Open in Open mode.
+                Expect(Sub(f) CType(f, frmOpen).btnBack.PerformClick())
+                main.btnAppendText.PerformClick()
+                Expect(Sub(f)
+                           Assert.True(CType(f, frmOpen).btnOpen.Visible)
+                           Assert.False(CType(f, frmOpen).btnAppend.Visible)
+                           CType(f, frmOpen).btnBack.PerformClick()
+                       End Sub)
+                main.OpenToolStripMenuItem.PerformClick()
             End Sub)
     End Sub
 
@@ -208,6 +218,7 @@ Public Class FileTests
                 Box(main).SelectionStart = Box(main).TextLength
                 Type(Box(main), " more")
                 main.SaveToolStripMenuItem.PerformClick()
+                Assert.True(Box(main).Focused)
                 Type(Box(main), " again")
                 main.SaveToolStripMenuItem.PerformClick()
                 Assert.Equal(3, main.TabControl1.SelectedTab.ImageIndex)

@@ -8,8 +8,13 @@ Module Main
         Else
             ' Maps .dild to JunkPad2, whose open command passes the quoted file path, so Explorer
             ' launches this executable with it.
-            My.Computer.Registry.ClassesRoot.CreateSubKey(".dild").SetValue("", "JunkPad2", Microsoft.Win32.RegistryValueKind.String)
-            My.Computer.Registry.ClassesRoot.CreateSubKey("JunkPad2\shell\open\command").SetValue("", Application.ExecutablePath & " ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
+            ' The program's path is quoted too, for a folder whose name has spaces.
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey(".dild")
+                key.SetValue("", "JunkPad2", Microsoft.Win32.RegistryValueKind.String)
+            End Using
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey("JunkPad2\shell\open\command")
+                key.SetValue("", """" & Application.ExecutablePath & """ ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
+            End Using
             MsgBox("This program has been associated with the .dild extension. You may now open a .dild file from Windows Explorer.")
         End If
     End Sub 'Main

@@ -25,44 +25,52 @@ Partial Public Class frmMain
             End
         End If
         Try
-            ' Only the selected tab is asked about. With no tab selected, the Catch below ends the
-            ' program without a prompt.
-            If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = True Then
-                Dim thingy As MsgBoxResult
-                ' MsgBox styles add up as numbers. Question 32 plus Critical 16 gives 48, the
-                ' Exclamation icon, and AbortRetryIgnore 2 plus OkCancel 1 gives 3, YesNoCancel,
-                ' which is why only Yes, No and Cancel are tested below.
-                thingy = MsgBox("Save changes to " & TabControl1.SelectedTab.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "JunkPad")
-                ' No returns without cancelling, so the form closes and the changes are dropped.
-                If thingy = MsgBoxResult.No Then Exit Sub         'If you choose no, do nothing
-                If thingy = MsgBoxResult.Cancel Then
-                    e.Cancel = True
-                    Exit Sub
-                End If
-                If thingy = MsgBoxResult.Yes Then
-                    If openedfile = "" Then
-                        ' Closing is cancelled before the dialog opens, so the form stays open
-                        ' after saving.
+            ' Each text tab is asked about in turn, selected first; a web tab has nothing to save.
+            For Each page As TabPage In TabControl1.TabPages
+                If TypeOf page.Controls(0) Is WebBrowser Then Continue For
+                TabControl1.SelectTab(page)
+                If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = True Then
+                    Dim thingy As MsgBoxResult
+                    ' MsgBox styles add up as numbers. Question 32 plus Critical 16 gives 48, the
+                    ' Exclamation icon, and AbortRetryIgnore 2 plus OkCancel 1 gives 3, YesNoCancel,
+                    ' which is why only Yes, No and Cancel are tested below.
+                    thingy = MsgBox("Save changes to " & TabControl1.SelectedTab.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "JunkPad")
+                    ' No drops this tab's changes and goes on to the next tab.
+                    If thingy = MsgBoxResult.No Then Continue For         'If you choose no, do nothing
+                    If thingy = MsgBoxResult.Cancel Then
                         e.Cancel = True
-                        frmSave.lblFromSaveBtn.Text = 1                 'Choose which case
-                        frmSave.ShowDialog()
-                    Else
-                        e.Cancel = True
-                        ' Save the file before closing
-                        If openedfile.Contains(".dild") = True Or openedfile.Contains(".rtf") Then
-                            frmSave.comboxEditor.SelectedItem = "Save as rich text file"
-                            frmSave.lblFromSave1.Text = 1
+                        Exit Sub
+                    End If
+                    If thingy = MsgBoxResult.Yes Then
+                        If openedfile = "" Then
+                            ' Closing is cancelled before the dialog opens, so the form stays open
+                            ' after saving.
+                            e.Cancel = True
+                            frmSave.lblFromSaveBtn.Text = 1                 'Choose which case
                             frmSave.ShowDialog()
+                            ' Cleared again, so that a later quick save or save before an open
+                            ' does not end the program.
+                            frmSave.lblFromSaveBtn.Text = 0
                         Else
-                            frmSave.comboxEditor.SelectedItem = "Save as plain text file"
-                            frmSave.lblFromSave1.Text = 1
-                            frmSave.ShowDialog()
+                            e.Cancel = True
+                            ' Save the file before closing
+                            If LCase(openedfile).EndsWith(".dild") Or LCase(openedfile).EndsWith(".rtf") Then
+                                frmSave.comboxEditor.SelectedItem = "Save as rich text file"
+                                frmSave.lblFromSave1.Text = 1
+                                frmSave.ShowDialog()
+                            Else
+                                frmSave.comboxEditor.SelectedItem = "Save as plain text file"
+                                frmSave.lblFromSave1.Text = 1
+                                frmSave.ShowDialog()
+                            End If
+                            ' frmSave ends in its own Load here, and Mono then leaves no control with the keys.
+                            TabControl1.SelectedTab.Controls(0).Focus()
                         End If
-                        ' frmSave ends in its own Load here, and Mono then leaves no control with the keys.
-                        TabControl1.SelectedTab.Controls(0).Focus()
+                        ' The closing is cancelled, so the other tabs are asked at the next close.
+                        Exit Sub
                     End If
                 End If
-            End If
+            Next
         Catch ex As Exception
             End
         End Try

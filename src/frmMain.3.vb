@@ -35,10 +35,8 @@ Partial Public Class frmMain
         If My.Application.CommandLineArgs.Count > 0 Then
 
             openedfile = My.Application.CommandLineArgs(0).ToString()
-            ' Contains is case-sensitive and matches anywhere in the path. A name ending in ".RTF"
-            ' takes the plain-text branch, and any path containing ".rtf" in a folder name takes
-            ' the rich-text branch.
-            If openedfile.Contains(".dild") Or openedfile.Contains(".rtf") Then
+            ' The extension decides, in any letter case: "NOTES.RTF" opens as rich text.
+            If LCase(openedfile).EndsWith(".dild") Or LCase(openedfile).EndsWith(".rtf") Then
                 ' LoadFile with only a path reads the file as RTF and throws if the content is not
                 ' RTF.
                 CType(TabControl1.SelectedTab.Controls(0), RichTextBox).LoadFile(My.Application.CommandLineArgs(0))
@@ -373,7 +371,8 @@ Partial Public Class frmMain
 
 
     Private Sub ChangeWindowColourToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ChangeWindowColourToolStripMenuItem.Click
-        dlgColour.ShowDialog()
+        ' Cancel keeps the colours as they are.
+        If dlgColour.ShowDialog() <> DialogResult.OK Then Exit Sub
         Me.BackColor = dlgColour.Color
         ToolStrip1.BackColor = dlgColour.Color
         ToolStrip2.BackColor = dlgColour.Color
@@ -390,7 +389,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ChangeTextColourwindowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ChangeTextColourwindowToolStripMenuItem.Click
-        dlgColour.ShowDialog()
+        If dlgColour.ShowDialog() <> DialogResult.OK Then Exit Sub
         lblTab.ForeColor = dlgColour.Color
         lblTabs.ForeColor = dlgColour.Color
         MenuStrip1.ForeColor = dlgColour.Color
@@ -399,9 +398,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ChangeTextfieldBackgroundToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ChangeTextfieldBackgroundToolStripMenuItem.Click
+        If lblTabs.Text = 0 Then
+            MessageBox.Show("No tabs to change the background colour in.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
 
         If TypeOf TabControl1.SelectedTab.Controls(0) Is RichTextBox Then
-            dlgColour.ShowDialog()
+            If dlgColour.ShowDialog() <> DialogResult.OK Then Exit Sub
             ' Only the selected tab's box gets the colour; other and new tabs keep their own.
             CType(TabControl1.SelectedTab.Controls(0), RichTextBox).BackColor = dlgColour.Color
         Else

@@ -22,9 +22,8 @@ Partial Public Class frmMain
             If openedfile = "" Then
                 btnSaveAs_Click(Me, e)
             Else
-                ' Contains matches anywhere in the path. For example, "notes.rtf.txt" is still
-                ' offered as rich text.
-                If openedfile.Contains(".dild") Or openedfile.Contains(".rtf") Then
+                ' The extension decides, in any letter case, as when the program starts with a file.
+                If LCase(openedfile).EndsWith(".dild") Or LCase(openedfile).EndsWith(".rtf") Then
                     frmSave.comboxEditor.SelectedItem = "Save as rich text file"
                     ' Tells frmSave it was opened from Save rather than Save As.
                     frmSave.lblFromSave1.Text = 1
@@ -112,6 +111,8 @@ Partial Public Class frmMain
                 ' Every edit path in this file sets icon index 1 on the edited tab.
                 TabControl1.SelectedTab.ImageIndex = 1
                 Clipboard.SetDataObject(backupData)
+                ' Releases the picture's file.
+                Photo.Dispose()
             End If
         Catch oomex As OutOfMemoryException
             MessageBox.Show("Invaild image selected.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -364,7 +365,8 @@ Partial Public Class frmMain
         Dim InitailDirectoryString As String
 
         Try
-            If TypeOf TabControl1.SelectedTab.Controls.Item(0) Is WebBrowser Then
+            ' With no tab open, a new web tab is created.
+            If lblTabs.Text <> 0 AndAlso TypeOf TabControl1.SelectedTab.Controls.Item(0) Is WebBrowser Then
                 Dim ofd As OpenFileDialog = New OpenFileDialog()
                 ofd.Filter = "HTML Files (*.html)|*.html|HTM Files (*.htm)|*.htm|All files (*.*)|*.*"
                 InitailDirectoryString = ofd.InitialDirectory.ToString
@@ -438,6 +440,7 @@ Partial Public Class frmMain
     ''' right button prompts for a custom indent.
     ''' </summary>
     Private Sub btnBullets_MouseUp(sender As Object, e As MouseEventArgs) Handles btnBullets.MouseUp
+        If e.Button <> System.Windows.Forms.MouseButtons.Right Then Exit Sub
         If lblTabs.Text = 0 Then
             MessageBox.Show("No tabs to add bullet points to.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -492,6 +495,7 @@ Partial Public Class frmMain
     ''' prompt.
     ''' </summary>
     Private Sub btnIndent_MouseUp(sender As Object, e As MouseEventArgs) Handles btnIndent.MouseUp
+        If e.Button <> System.Windows.Forms.MouseButtons.Right Then Exit Sub
         If lblTabs.Text = 0 Then
             MessageBox.Show("No tabs to add the indent points to.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub

@@ -82,14 +82,15 @@ Partial Public Class frmMain
             ' The dialog opens on the selection's text colour, but the chosen colour is applied as
             ' the highlight behind it.
             dlgColour.Color = RTB.SelectionColor
-            dlgColour.ShowDialog()
+            ' Cancel leaves the highlight as it is.
+            If dlgColour.ShowDialog() <> DialogResult.OK Then Exit Sub
             RTB.SelectionBackColor = dlgColour.Color
 
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             If TypeOf TabControl1.SelectedTab.Controls.Item(0) Is RichTextBox Then
                 'Normal text colour
                 Dim RTB As RichTextBox = TabControl1.SelectedTab.Controls.Item(0)
-                dlgColour.ShowDialog()
+                If dlgColour.ShowDialog() <> DialogResult.OK Then Exit Sub
                 ' A right click changes the background of the whole control, not just the
                 ' selection.
                 RTB.BackColor = dlgColour.Color
@@ -196,6 +197,12 @@ Partial Public Class frmMain
                             ' count itself.
                             frmSave.lblFromSaveChanges.Text = 1
                             frmSave.ShowDialog()
+                            ' Cleared again, so that after < Back the next save does not close the tab.
+                            frmSave.lblFromSaveChanges.Text = 0
+                            If lblTabs.Text = 0 Then
+                                Me.Text = "JunkPad II - Empty"
+                                Exit Sub
+                            End If
                             Me.Text = "JunkPad II - " & TabControl1.SelectedTab.Text
                         End If
                     Else
@@ -270,7 +277,7 @@ Partial Public Class frmMain
         End If
         Dim RTB As RichTextBox = TabControl1.SelectedTab.Controls.Item(0)
         dlgColour.Color = RTB.SelectionColor
-        dlgColour.ShowDialog()
+        If dlgColour.ShowDialog() <> DialogResult.OK Then Exit Sub
         RTB.SelectionBackColor = dlgColour.Color
     End Sub
 
@@ -287,11 +294,15 @@ Partial Public Class frmMain
         Try
             ' The empty value name sets the key's default value, which points the .dild extension
             ' at the JunkPad2 class written below.
-            My.Computer.Registry.ClassesRoot.CreateSubKey(".dild").SetValue("", "JunkPad2", Microsoft.Win32.RegistryValueKind.String)
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey(".dild")
+                key.SetValue("", "JunkPad2", Microsoft.Win32.RegistryValueKind.String)
+            End Using
             ' The shell replaces %l with the long path of the opened file, and the quotes keep
-            ' paths with spaces as a single argument. The stored path is the current executable
-            ' location.
-            My.Computer.Registry.ClassesRoot.CreateSubKey("JunkPad2\shell\open\command").SetValue("", Application.ExecutablePath & " ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
+            ' paths with spaces as a single argument, the program's own path as well as the file's.
+            ' The stored path is the current executable location.
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey("JunkPad2\shell\open\command")
+                key.SetValue("", """" & Application.ExecutablePath & """ ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
+            End Using
             MsgBox("This program has been associated with the .dild extension. You may now open a .dild file from Windows Explorer.")
         Catch ex As UnauthorizedAccessException
             ' Writing under ClassesRoot can need administrator rights, so a refused write lands

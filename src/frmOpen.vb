@@ -270,6 +270,8 @@ Public Class frmOpen
                     ' ShowDialog blocks until frmSave closes, so the save step is over before the
                     ' file dialog below appears.
                     frmSave.ShowDialog()
+                    ' Cleared again, so that after < Back the next Save As is an ordinary one.
+                    frmSave.lblFromOpen.Text = 0
 
                     '------------------------------------------------------------------------------
 
@@ -485,6 +487,9 @@ Public Class frmOpen
 
                 frmMain.TabControl1.SelectTab(myTabPage)
 
+                ' Counted before loading, so a tab left empty by a failed load is counted too.
+                frmMain.lblTabs.Text = frmMain.lblTabs.Text + 1
+
                 Try
                     ' LoadFile with only a path expects RTF content. A file in another format
                     ' raises ArgumentException, which is caught below with its own message.
@@ -497,8 +502,6 @@ Public Class frmOpen
                     End If
 
                     frmMain.Text = "JunkPad II - " & frmMain.TabControl1.SelectedTab.Text
-
-                    frmMain.lblTabs.Text = frmMain.lblTabs.Text + 1
 
                     Dim chars As String = DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength
                     frmMain.lblCharCount.Text = "Characters: " & chars
@@ -534,7 +537,7 @@ Public Class frmOpen
                 Catch ex As ArgumentException
                     MessageBox.Show("This file is missing some information needed to open it in this format.", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Catch ex As Exception
-
+                    MessageBox.Show("An error occured while opening the file.", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
 
             End If
@@ -643,6 +646,7 @@ Public Class frmOpen
                     ' Modal, as in the plain text path, so the save dialog closes before the file
                     ' is picked.
                     frmSave.ShowDialog()
+                    frmSave.lblFromOpen.Text = 0
 
                     Try
                         myOpenFileDialog.DefaultExt = "*.dild"
@@ -814,7 +818,16 @@ Public Class frmOpen
             If myOpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK And _
                             myOpenFileDialog.FileName.Length > 0 Then
 
-                DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).LoadFile(myOpenFileDialog.FileName)
+                ' A file that does not load leaves the tab as it was and this dialog up.
+                Try
+                    DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).LoadFile(myOpenFileDialog.FileName)
+                Catch ex As ArgumentException
+                    MessageBox.Show("This file is missing some information needed to open it in this format.", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
+                Catch ex As Exception
+                    MessageBox.Show("An error occured while opening the file.", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
+                End Try
 
                 frmMain.Text = "JunkPad II - " & frmMain.TabControl1.SelectedTab.Text
 
@@ -943,7 +956,8 @@ Public Class frmOpen
                 End Try
 
             Catch ex As Exception
-
+                ' A cancelled file dialog leaves no name, and needs no message.
+                If myOpenFileDialog.FileName <> "" Then MessageBox.Show("An error occured while opening the file.", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
 
             myOpenFileDialog.Dispose()
@@ -992,7 +1006,7 @@ Public Class frmOpen
         ' An edited tab gets the longer text because the open path will offer to save it first.
         If comboxEditor.SelectedItem = "Replace current tab with file" Then
             lblEditorSet.Text = "After you select your file, JunkPad will load the file into the selected tab. You can change the name of the tab under 'Tab Name Setup'"
-            If DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified Then
+            If frmMain.lblTabs.Text <> 0 AndAlso DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified Then
                 lblEditorSet.Text = "JunkPad will offer you the option to save your modified tab. After you select your file, JunkPad will load the file into the selected tab. You can change the name of the tab under 'Tab Name Setup'"
             End If
         End If

@@ -140,9 +140,8 @@ Public Class frmQuickTabs
                     frmMain.TabControl1.SelectTab(mynewtab)
                     frmMain.TabControl1.SelectedTab.Text = tabname
                     frmMain.lblTabs.Text = frmMain.lblTabs.Text + 1
-                    ' This sets the caption of this dialog, while Create Tab sets the caption of
-                    ' the main window.
-                    Me.Text = "JunkPad II" & " - " & frmMain.TabControl1.SelectedTab.Text
+                    ' The main window's caption follows the clone, as it does for Create Tab.
+                    frmMain.Text = "JunkPad II" & " - " & frmMain.TabControl1.SelectedTab.Text
                     ' Every clone gets image index 4, the same icon that radIcon5 selects.
                     frmMain.TabControl1.SelectedTab.ImageIndex = 4
                     ' Cleared last, after any paste, so the new tab starts unmodified.
@@ -162,7 +161,7 @@ Public Class frmQuickTabs
                     frmMain.TabControl1.SelectTab(mynewtab)
                     frmMain.TabControl1.SelectedTab.Text = tabname
                     frmMain.lblTabs.Text = frmMain.lblTabs.Text + 1
-                    Me.Text = "JunkPad II" & " - " & frmMain.TabControl1.SelectedTab.Text
+                    frmMain.Text = "JunkPad II" & " - " & frmMain.TabControl1.SelectedTab.Text
                     frmMain.TabControl1.SelectedTab.ImageIndex = 4
                     CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Paste()
                     CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
@@ -184,7 +183,7 @@ Public Class frmQuickTabs
             ' Pastes the text copied from the source tab above.
             CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Paste()
             frmMain.lblTabs.Text = frmMain.lblTabs.Text + 1
-            Me.Text = "JunkPad II" & " - " & frmMain.TabControl1.SelectedTab.Text
+            frmMain.Text = "JunkPad II" & " - " & frmMain.TabControl1.SelectedTab.Text
             frmMain.TabControl1.SelectedTab.ImageIndex = 4
             CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
         Catch ex As Exception

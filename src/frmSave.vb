@@ -160,7 +160,7 @@ Public Class frmSave
 
                         Me.Close()
                         theDialog.Dispose()
-                        MessageBox.Show("Saved file successfully!", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show("Saved file successfully!", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Catch ex As ArgumentException
 
                     Catch invalidIOException As IOException
@@ -184,8 +184,7 @@ Public Class frmSave
                 End If
 
                 ' This test sits inside the lblFromOpen block, so it is only reached when
-                ' lblFromOpen was "1". After the save attempt, End below quits the editor whether
-                ' the save worked or not.
+                ' lblFromOpen was "1". End quits the editor only once the save has worked.
                 If lblFromSaveBtn.Text = 1 Then
                     If comboxEditor.SelectedItem = "Save as plain text file" Then
                         Dim theFile As StreamWriter
@@ -201,9 +200,10 @@ Public Class frmSave
                             theFile.Dispose()
 
                             ' Only lblFromOpen is cleared here, and End below ends the process
-                            ' anyway.
+                            ' anyway once the file is written.
                             lblFromOpen.Text = 0
-                            MessageBox.Show("Saved file successfully!", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            MessageBox.Show("Saved file successfully!", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            End
 
                         Catch ex As ArgumentException
 
@@ -215,7 +215,6 @@ Public Class frmSave
                             MessageBox.Show("Saving failed!", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                         End Try
-                        End
                         theDialog.Dispose()
                     End If
                     If comboxEditor.SelectedItem = "Save as rich text file" Then
@@ -252,15 +251,16 @@ Public Class frmSave
     ''' </summary>
     Private Sub frmSave_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If lblFromSave1.Text = 1 Then
-            If comboxEditor.SelectedItem = "Save as rich text file" Then
-                ' SaveFile writes RTF to any name. Execution then goes on into the Try below,
-                ' where the plain text test is false.
-                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(frmMain.openedfile, RichTextBoxStreamType.RichText)
-                CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
-                frmMain.TabControl1.SelectedTab.ImageIndex = 3
-                Me.Close()
-            End If
+            ' A rich text save that fails is reported by the same Catch as a plain one.
             Try
+                If comboxEditor.SelectedItem = "Save as rich text file" Then
+                    ' SaveFile writes RTF to any name. Execution then goes on to the plain text
+                    ' test below, which is false.
+                    CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(frmMain.openedfile, RichTextBoxStreamType.RichText)
+                    CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
+                    frmMain.TabControl1.SelectedTab.ImageIndex = 3
+                    Me.Close()
+                End If
                 If comboxEditor.SelectedItem = "Save as plain text file" Then
                     Dim theFile As StreamWriter
                     theFile = File.CreateText(frmMain.openedfile)
@@ -281,8 +281,9 @@ Public Class frmSave
             ' The flag is reset whether or not the save succeeded, so the next showing does not
             ' save again on its own.
             lblFromSave1.Text = 0
-            ' End stops the process at once, so frmMain's closing handlers do not run.
-            If lblFromSaveBtn.Text = 1 Then
+            ' End stops the process at once, so frmMain's closing handlers do not run. A save that
+            ' failed leaves the box modified, and the program goes on.
+            If lblFromSaveBtn.Text = 1 And CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False Then
                 End
             End If
             Me.Close()

@@ -2,8 +2,8 @@ Public Class frmSearch
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         Dim strFind As String = txtFind.Text
         ' InStr returns a 1-based position, or 0 when the text is absent, so a nonzero value means
-        ' found.
-        Dim intPosition As String = InStr(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind)
+        ' found. Letter case counts only with Match Case ticked.
+        Dim intPosition As String = InStr(1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind, If(chkMatchCase.Checked, CompareMethod.Binary, CompareMethod.Text))
 
         If strFind = String.Empty Then
             Exit Sub
@@ -21,7 +21,7 @@ Public Class frmSearch
     End Sub
     Private Sub btnReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReplace.Click
         Dim strFind As String = txtFind1.Text
-        Dim intPosition As String = InStr(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind)
+        Dim intPosition As String = InStr(1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind, If(chkMatchCase.Checked, CompareMethod.Binary, CompareMethod.Text))
         Dim strReplace As String = txtReplace.Text
 
         If strFind = String.Empty Then
@@ -46,9 +46,11 @@ Public Class frmSearch
         Me.Hide()
     End Sub
     Private Sub btnFindNext_Click(sender As System.Object, e As System.EventArgs) Handles btnFindNext.Click
-        ' SelectionStart is 0-based and InStr is 1-based, so +1 converts and another +1 skips the
-        ' current match. With a match selected at index 4, the search resumes at InStr position 6.
-        Dim intPosition As Integer = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart + 2
+        ' SelectionStart is 0-based and InStr is 1-based, so +1 converts and, when something is
+        ' selected, another +1 skips the current match. With a match selected at index 4, the
+        ' search resumes at InStr position 6; with only the caret at index 0, at position 1.
+        Dim intPosition As Integer = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart + 1
+        If CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength > 0 Then intPosition = intPosition + 1
         Dim comparetype As CompareMethod
 
         If chkMatchCase.Checked = True Then
@@ -74,11 +76,20 @@ Public Class frmSearch
     Private Sub btnReplaceAll_Click(sender As Object, e As EventArgs) Handles btnReplaceAll.Click
         Dim intLocation As Integer
         Dim intLength As Integer
-        ' Reassigning Rtf replaces the whole content, so the selection is saved here and restored
-        ' afterwards.
+        ' Each match in the text is selected and replaced in turn, so the formatting markup is
+        ' left alone. The selection is saved here and restored afterwards.
         intLocation = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart
         intLength = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength
-        CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Rtf = Replace(CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Rtf, Trim(txtFind1.Text), Trim(txtReplace.Text), 1, -1, CompareMethod.Binary)
+        Dim finds As RichTextBoxFinds = If(chkMatchCase.Checked, RichTextBoxFinds.MatchCase, RichTextBoxFinds.None)
+        Dim intFound As Integer = If(Trim(txtFind1.Text) = "", -1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Find(Trim(txtFind1.Text), 0, finds))
+        While intFound >= 0
+            ' Find selects the match on Windows but not under Mono, so it is selected here.
+            CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Select(intFound, Len(Trim(txtFind1.Text)))
+            CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = Trim(txtReplace.Text)
+            intFound = intFound + Len(Trim(txtReplace.Text))
+            If intFound >= CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength Then Exit While
+            intFound = CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Find(Trim(txtFind1.Text), intFound, finds)
+        End While
         CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionStart = intLocation
         CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength = intLength
         frmMain.Focus()

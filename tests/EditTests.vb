@@ -50,10 +50,12 @@ Public Class EditTests
                 Dim search As frmSearch = Forms.frmSearch
                 search.txtFind.Text = "word"
                 search.btnFind.PerformClick()
-                Assert.Equal(5, Box(main).SelectionStart)
+                Assert.Equal(0, Box(main).SelectionStart)
                 Assert.Equal(4, Box(main).SelectionLength)
-                Box(main).Select(0, 0)
                 search.chkMatchCase.Checked = True
+                search.btnFind.PerformClick()
+                Assert.Equal(5, Box(main).SelectionStart)
+                Box(main).Select(0, 0)
                 search.btnFindNext.PerformClick()
                 Assert.Equal(5, Box(main).SelectionStart)
                 search.btnFindNext.PerformClick()
@@ -69,7 +71,7 @@ Public Class EditTests
                 search.txtReplace.Text = "bird"
                 Reply(DialogResult.OK)
                 search.btnReplace.PerformClick()
-                Assert.Equal("Word bird WORD word", Box(main).Text)
+                Assert.Equal("bird word WORD word", Box(main).Text)
                 Assert.Equal("word was replaced with bird", Dialogs(1))
                 Reply(DialogResult.OK)
                 search.txtFind.Text = "cat"
@@ -81,15 +83,28 @@ Public Class EditTests
     End Sub
 
     <Fact>
-    Public Sub ReplaceAllWorksOnTheRtfCaseSensitively()
+    Public Sub ReplaceAllReplacesTheTextNotTheMarkup()
         Run(Sub(main)
-                Type(Box(main), "a cat, a Cat and a cat")
+                Type(Box(main), "a cat, a Cat and a café")
                 main.btnFindReplace.PerformClick()
                 Dim search As frmSearch = Forms.frmSearch
                 search.txtFind1.Text = " cat "
                 search.txtReplace.Text = "dog "
+                search.chkMatchCase.Checked = True
                 search.btnReplaceAll.PerformClick()
-                Assert.Equal("a dog, a Cat and a dog", Box(main).Text.TrimEnd(vbLf))
+                Assert.Equal("a dog, a Cat and a café", Box(main).Text.TrimEnd(vbLf))
+                search.chkMatchCase.Checked = False
+                search.btnReplaceAll.PerformClick()
+                Assert.Equal("a dog, a dog and a café", Box(main).Text.TrimEnd(vbLf))
+                ' The rich text keeps "é" escaped, and the markup holds "par".
+                search.txtFind1.Text = "é"
+                search.txtReplace.Text = "e par"
+                search.btnReplaceAll.PerformClick()
+                Assert.Equal("a dog, a dog and a cafe par", Box(main).Text.TrimEnd(vbLf))
+                search.txtFind1.Text = "par"
+                search.txtReplace.Text = "bar"
+                search.btnReplaceAll.PerformClick()
+                Assert.Equal("a dog, a dog and a cafe bar", Box(main).Text.TrimEnd(vbLf))
             End Sub)
     End Sub
 
@@ -168,6 +183,9 @@ Public Class EditTests
                 PickColour(Color.Yellow)
                 MouseUp(main.btnHighLight, MouseButtons.Left)
                 Assert.Equal(Color.Yellow.ToArgb(), Box(main).SelectionBackColor.ToArgb())
+                Expect(Sub(f) f.DialogResult = DialogResult.Cancel)
+                MouseUp(main.btnHighLight, MouseButtons.Left)
+                Assert.Equal(Color.Yellow.ToArgb(), Box(main).SelectionBackColor.ToArgb())
                 PickColour(Color.Blue)
                 MouseUp(main.btnHighLight, MouseButtons.Right)
                 Assert.Equal(Color.Blue.ToArgb(), Box(main).BackColor.ToArgb())
@@ -231,6 +249,14 @@ Public Class EditTests
                 Assert.Equal(3, main.TabControl1.TabCount)
                 Assert.Equal(6, main.TabControl1.SelectedTab.ImageIndex)
                 Assert.Equal("3", main.lblTabs.Text)
+                ' With no tab open, a local file opens in a new web tab.
+                Reply(DialogResult.Yes)
+                MouseUp(main.btnCloseTab, MouseButtons.Right)
+                PickFile(page)
+                Reply(DialogResult.OK)
+                main.LoadLocalFileToolStripMenuItem.PerformClick()
+                Assert.IsType(Of WebBrowser)(main.TabControl1.SelectedTab.Controls(0))
+                Assert.Equal("1", main.lblTabs.Text)
             End Sub)
     End Sub
 
@@ -257,6 +283,11 @@ Public Class EditTests
                 Assert.Equal(74, main.pnlTop.Height)
                 Assert.True(main.ToolStrip2.Visible)
                 Assert.False(main.ShowPanelToolStripMenuItem.Enabled)
+                Reply(DialogResult.Yes)
+                MouseUp(main.btnCloseTab, MouseButtons.Right)
+                Reply(DialogResult.OK)
+                main.ChangeTextfieldBackgroundToolStripMenuItem.PerformClick()
+                Assert.Equal("No tabs to change the background colour in.", Dialogs.Last())
             End Sub)
     End Sub
 
@@ -286,11 +317,14 @@ Public Class EditTests
     <Fact>
     Public Sub AssociateWithDildFiles()
         Run(Sub(main)
-                Reply(DialogResult.OK)
-                main.AssociateWithDILDFilesToolStripMenuItem.PerformClick()
+                ' The menu, and Main run with no file; the program's path is quoted as well.
+                For Each associate As Action In {Sub() main.AssociateWithDILDFilesToolStripMenuItem.PerformClick(), Sub() Global.JunkPadII.Main.Main()}
+                    Reply(DialogResult.OK)
+                    associate()
+                    Assert.Equal("""" & Application.ExecutablePath & """ ""%l"" ", CStr(Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("JunkPad2\shell\open\command").GetValue("")))
+                Next
                 Assert.StartsWith("This program has been associated", Dialogs(0))
             End Sub)
         Assert.Equal("JunkPad2", Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(".dild").GetValue(""))
-        Assert.EndsWith(" ""%l"" ", CStr(Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("JunkPad2\shell\open\command").GetValue("")))
     End Sub
 End Class

@@ -111,7 +111,14 @@ Public Class FileTests
                 PickFile(plain)
                 main.OpenToolStripMenuItem.PerformClick()
                 Assert.Equal("replacement", Box(main).Text)
-                ' Saving before an open leaves no mode behind: the next Save As names the tab.
+                ' Saving before an open, even one backed out of, leaves no mode behind: the next
+                ' Save As names the tab.
+                Type(Box(main), "?")
+                OpenAs("Plain Text", "Replace current tab with file")
+                Reply(DialogResult.Yes)
+                Expect(Sub(f) CType(f, frmSave).btnBack.PerformClick())
+                Expect(Sub(f) f.DialogResult = DialogResult.Cancel)
+                main.OpenToolStripMenuItem.PerformClick()
                 SaveAs("Save as plain text file")
                 PickFile(Path.Combine(folder, "later.txt"))
                 main.btnSaveAs.PerformClick()
@@ -134,6 +141,13 @@ Public Class FileTests
                 Reply(DialogResult.OK)
                 main.OpenToolStripMenuItem.PerformClick()
                 Assert.Equal("An error occured while opening the file.", Dialogs.Last())
+                ' With no tab open, choosing to replace one is refused, not a crash.
+                Reply(DialogResult.Yes)
+                MouseUp(main.btnCloseTab, MouseButtons.Right)
+                OpenAs("Plain Text", "Replace current tab with file")
+                Reply(DialogResult.OK)
+                main.OpenToolStripMenuItem.PerformClick()
+                Assert.StartsWith("You can't overwrite an non-existant tab.", Dialogs.Last())
             End Sub)
     End Sub
 
@@ -253,6 +267,8 @@ Public Class FileTests
         Dim opened As String = Temp("close.txt", "")
         Run(Sub(main)
                 Type(Box(main), "unsaved")
+                ' The tab with changes is asked about when another tab is selected.
+                main.btnNew.PerformClick()
                 Reply(DialogResult.Cancel)
                 main.Close()
                 Assert.True(main.Visible)
@@ -275,8 +291,12 @@ Public Class FileTests
                 main.Close()
                 Assert.True(main.Visible)
                 Assert.Equal(named, main.TabControl1.SelectedTab.Text)
+                ' A later Save saves and leaves the program running.
+                Type(Box(main), " more")
+                main.SaveToolStripMenuItem.PerformClick()
+                Assert.True(main.Visible)
             End Sub)
-        Assert.Equal("new text", File.ReadAllText(named))
+        Assert.Equal("new text more", File.ReadAllText(named))
     End Sub
 
     <Fact>

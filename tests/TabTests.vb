@@ -179,6 +179,15 @@ Public Class TabTests
                 Reply(DialogResult.Cancel)
                 MouseUp(main.btnCloseTab, MouseButtons.Left)
                 Assert.Equal(2, main.TabControl1.TabCount)
+                ' < Back in the save leaves the tab, and the next Save As keeps it open.
+                Reply(DialogResult.Yes)
+                Expect(Sub(f) CType(f, frmSave).btnBack.PerformClick())
+                MouseUp(main.btnCloseTab, MouseButtons.Left)
+                Expect(Sub(f) CType(f, frmSave).btnOpen.PerformClick())
+                PickFile(Path.ChangeExtension(saved, ".bak"))
+                main.btnSaveAs.PerformClick()
+                Assert.Equal(2, main.TabControl1.TabCount)
+                Type(Box(main), " too")
                 Reply(DialogResult.Yes)
                 Expect(Sub(f) CType(f, frmSave).btnOpen.PerformClick())
                 PickFile(saved)
@@ -192,7 +201,7 @@ Public Class TabTests
                 Assert.Equal("0", main.lblTabs.Text)
                 Assert.Equal("JunkPad II - Empty", main.Text)
             End Sub)
-        Assert.Equal("keep me", File.ReadAllText(saved))
+        Assert.Equal("keep me too", File.ReadAllText(saved))
     End Sub
 
     <Fact>

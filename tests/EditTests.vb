@@ -183,12 +183,13 @@ Public Class EditTests
                 PickColour(Color.Yellow)
                 MouseUp(main.btnHighLight, MouseButtons.Left)
                 Assert.Equal(Color.Yellow.ToArgb(), Box(main).SelectionBackColor.ToArgb())
-                Expect(Sub(f) f.DialogResult = DialogResult.Cancel)
-                MouseUp(main.btnHighLight, MouseButtons.Left)
-                Assert.Equal(Color.Yellow.ToArgb(), Box(main).SelectionBackColor.ToArgb())
                 PickColour(Color.Blue)
                 MouseUp(main.btnHighLight, MouseButtons.Right)
                 Assert.Equal(Color.Blue.ToArgb(), Box(main).BackColor.ToArgb())
+                ' Cancel keeps the highlight.
+                Expect(Sub(f) f.DialogResult = DialogResult.Cancel)
+                MouseUp(main.btnHighLight, MouseButtons.Left)
+                Assert.Equal(Color.Yellow.ToArgb(), Box(main).SelectionBackColor.ToArgb())
             End Sub)
     End Sub
 

@@ -290,6 +290,10 @@ Partial Public Class frmMain
             MessageBox.Show("You can't append text to an non-existant tab!", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If TypeOf TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Appending text is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         ' The label is set before ShowDialog so frmOpen holds it while the dialog runs.
         frmOpen.lblFromAppend.Text = 1
         frmOpen.ShowDialog()
@@ -525,6 +529,8 @@ Partial Public Class frmMain
         If lblTabs.Text = 0 Then
             MessageBox.Show("No tabs to change WordWrap setting in.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
+        ElseIf TypeOf TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Changing the WordWrap setting is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             If DisableWordWrapToolStripMenuItem.Checked = False Then
                 DisableWordWrapToolStripMenuItem.Checked = True
@@ -597,6 +603,8 @@ Partial Public Class frmMain
 
 
             Exit Sub
+        ElseIf TypeOf TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Searching text is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             ' Search is shown modeless, unlike the other dialogs, so tabs can change while it is
             ' open.
@@ -608,6 +616,8 @@ Partial Public Class frmMain
         If lblTabs.Text = 0 Then
             MessageBox.Show("No tabs open to save in.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        ElseIf TypeOf TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Saving is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ElseIf lblTabs.Text > 0 Then
             frmSave.ShowDialog()
         End If

@@ -18,6 +18,8 @@ Partial Public Class frmMain
         If lblTabs.Text = 0 Then
             MessageBox.Show("No tabs to save document in.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
+        ElseIf TypeOf TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Saving is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             If openedfile = "" Then
                 btnSaveAs_Click(Me, e)

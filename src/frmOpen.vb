@@ -146,6 +146,11 @@ Public Class frmOpen
                 MessageBox.Show("You can't overwrite an non-existant tab. You'll need to create a new one in order to load your file.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
+            ' A web tab holds no text to replace.
+            If TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+                MessageBox.Show("Your selected tab isn't Rich Text type!", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
 
             ' Only an edited tab gets the save prompt. An unedited one is replaced directly by the
             ' block further down.
@@ -559,6 +564,11 @@ Public Class frmOpen
                 ' Switching the editor combo to the new-tab choice also updates lblEditorSet
                 ' through its handler. The user has to press Open again.
                 comboxEditor.SelectedItem = "Create new tab & load file"
+                Exit Sub
+            End If
+            ' A web tab holds no text to replace.
+            If TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+                MessageBox.Show("Your selected tab isn't Rich Text type!", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
@@ -1006,7 +1016,7 @@ Public Class frmOpen
         ' An edited tab gets the longer text because the open path will offer to save it first.
         If comboxEditor.SelectedItem = "Replace current tab with file" Then
             lblEditorSet.Text = "After you select your file, JunkPad will load the file into the selected tab. You can change the name of the tab under 'Tab Name Setup'"
-            If frmMain.lblTabs.Text <> 0 AndAlso DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified Then
+            If frmMain.lblTabs.Text <> 0 AndAlso TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is RichTextBox AndAlso DirectCast(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified Then
                 lblEditorSet.Text = "JunkPad will offer you the option to save your modified tab. After you select your file, JunkPad will load the file into the selected tab. You can change the name of the tab under 'Tab Name Setup'"
             End If
         End If

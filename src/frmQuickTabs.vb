@@ -88,7 +88,8 @@ Public Class frmQuickTabs
         ' The box starts with the selected tab's name.
         If frmMain.lblTabs.Text > 0 Then
             Me.txtBoxName.Enabled = True
-            Me.chkDisableWordWrap.Enabled = True
+            ' A web tab has no word wrap to change.
+            Me.chkDisableWordWrap.Enabled = TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is RichTextBox
             Me.txtBoxName.Text = frmMain.TabControl1.SelectedTab.Text
         End If
 

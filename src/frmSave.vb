@@ -283,7 +283,7 @@ Public Class frmSave
             lblFromSave1.Text = 0
             ' End stops the process at once, so frmMain's closing handlers do not run. A save that
             ' failed leaves the box modified, and the program goes on.
-            If lblFromSaveBtn.Text = 1 And CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False Then
+            If lblFromSaveBtn.Text = 1 AndAlso CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False Then
                 End
             End If
             Me.Close()

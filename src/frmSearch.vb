@@ -1,5 +1,10 @@
 Public Class frmSearch
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+        ' This window stays open while tabs are closed or changed, so each button checks the tab.
+        If frmMain.lblTabs.Text = 0 OrElse TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Searching text is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         Dim strFind As String = txtFind.Text
         ' InStr returns a 1-based position, or 0 when the text is absent, so a nonzero value means
         ' found. Letter case counts only with Match Case ticked.
@@ -20,6 +25,10 @@ Public Class frmSearch
         End If
     End Sub
     Private Sub btnReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReplace.Click
+        If frmMain.lblTabs.Text = 0 OrElse TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Searching text is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         Dim strFind As String = txtFind1.Text
         Dim intPosition As String = InStr(1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind, If(chkMatchCase.Checked, CompareMethod.Binary, CompareMethod.Text))
         Dim strReplace As String = txtReplace.Text
@@ -46,6 +55,10 @@ Public Class frmSearch
         Me.Hide()
     End Sub
     Private Sub btnFindNext_Click(sender As System.Object, e As System.EventArgs) Handles btnFindNext.Click
+        If frmMain.lblTabs.Text = 0 OrElse TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Searching text is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         ' SelectionStart is 0-based and InStr is 1-based, so +1 converts and, when something is
         ' selected, another +1 skips the current match. With a match selected at index 4, the
         ' search resumes at InStr position 6; with only the caret at index 0, at position 1.
@@ -74,6 +87,10 @@ Public Class frmSearch
 
     End Sub
     Private Sub btnReplaceAll_Click(sender As Object, e As EventArgs) Handles btnReplaceAll.Click
+        If frmMain.lblTabs.Text = 0 OrElse TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
+            MessageBox.Show("Searching text is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         Dim intLocation As Integer
         Dim intLength As Integer
         ' Each match in the text is selected and replaced in turn, so the formatting markup is

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Runtime.InteropServices
-Imports JunkPadII.ToolBar
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

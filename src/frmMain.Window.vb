@@ -29,18 +29,15 @@ Partial Public Class frmMain
                 If TypeOf page.Controls(0) Is WebBrowser Then Continue For
                 TabControl1.SelectTab(page)
                 If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = True Then
-                    Dim thingy As MsgBoxResult
-                    ' MsgBox styles add up as numbers. Question 32 plus Critical 16 gives 48, the
-                    ' Exclamation icon, and AbortRetryIgnore 2 plus OkCancel 1 gives 3, YesNoCancel,
-                    ' which is why only Yes, No and Cancel are tested below.
-                    thingy = MsgBox("Save changes to " & TabControl1.SelectedTab.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "JunkPad")
+                    Dim response As MsgBoxResult
+                    response = MsgBox("Save changes to " & TabControl1.SelectedTab.Text & " ?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNoCancel, "JunkPad")
                     ' No drops this tab's changes and goes on to the next tab.
-                    If thingy = MsgBoxResult.No Then Continue For         'If you choose no, do nothing
-                    If thingy = MsgBoxResult.Cancel Then
+                    If response = MsgBoxResult.No Then Continue For         'If you choose no, do nothing
+                    If response = MsgBoxResult.Cancel Then
                         e.Cancel = True
                         Exit Sub
                     End If
-                    If thingy = MsgBoxResult.Yes Then
+                    If response = MsgBoxResult.Yes Then
                         If openedfile = "" Then
                             ' Closing is cancelled before the dialog opens, so the form stays open
                             ' after saving.

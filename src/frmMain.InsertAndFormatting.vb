@@ -250,8 +250,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub comFont_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comFont.SelectedIndexChanged
         Try
-            Dim rchfontstyle As Drawing.Font
-            rchfontstyle = CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont
             CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont = New System.Drawing.Font(comFont.SelectedItem.ToString, CInt(comFontSize.SelectedItem.ToString), CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont.Style)
         Catch ex As Exception
         End Try
@@ -267,8 +265,6 @@ Partial Public Class frmMain
                 ' Integer throws, so Cancel applies nothing. A size of zero or less also throws
                 ' from the Font constructor and is ignored too.
                 Dim resultText As Integer = InputBox("Enter the size you would like your font to be.", "Custom font size", "8")
-                Dim rchfontstyle As Drawing.Font
-                rchfontstyle = CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont
                 CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont = New System.Drawing.Font(comFont.SelectedItem.ToString, resultText, CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont.Style)
             Catch ex As Exception
             End Try
@@ -277,8 +273,6 @@ Partial Public Class frmMain
 
     Private Sub comFontSize_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comFontSize.SelectedIndexChanged
         Try
-            Dim rchfontstyle As Drawing.Font
-            rchfontstyle = CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont
             CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont = New System.Drawing.Font(comFont.SelectedItem.ToString, CInt(comFontSize.SelectedItem.ToString), CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionFont.Style)
         Catch ex As Exception
         End Try
@@ -364,14 +358,11 @@ Partial Public Class frmMain
     ''' created, subject to the 256 tab limit.
     ''' </summary>
     Private Sub LoadLocalFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadLocalFileToolStripMenuItem.Click
-        Dim InitailDirectoryString As String
-
         Try
             ' With no tab open, a new web tab is created.
             If lblTabs.Text <> 0 AndAlso TypeOf TabControl1.SelectedTab.Controls.Item(0) Is WebBrowser Then
                 Dim ofd As OpenFileDialog = New OpenFileDialog()
                 ofd.Filter = "HTML Files (*.html)|*.html|HTM Files (*.htm)|*.htm|All files (*.*)|*.*"
-                InitailDirectoryString = ofd.InitialDirectory.ToString
                 If ofd.ShowDialog() = DialogResult.OK Then
                     ' SafeFileName is the name without its folder, so the tab shows only the file
                     ' name.
@@ -385,11 +376,10 @@ Partial Public Class frmMain
                     MessageBox.Show("You have reached the maximux allowed tabs that can be created.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 Else
-                    Dim OURPICKSOFAR As OpenFileDialog = New OpenFileDialog
-                    InitailDirectoryString = OURPICKSOFAR.InitialDirectory.ToString
-                    OURPICKSOFAR.Filter = "HTML Files (*.html)|*.html|HTM Files (*.htm)|*.htm|All files (*.*)|*.*"
-                    If OURPICKSOFAR.ShowDialog = DialogResult.OK Then
-                        With OURPICKSOFAR
+                    Dim ofd As OpenFileDialog = New OpenFileDialog
+                    ofd.Filter = "HTML Files (*.html)|*.html|HTM Files (*.htm)|*.htm|All files (*.*)|*.*"
+                    If ofd.ShowDialog = DialogResult.OK Then
+                        With ofd
                             Dim Web As New WebBrowser
                             Dim Tab As New TabPage
 
@@ -397,13 +387,13 @@ Partial Public Class frmMain
                             Web.Dock = DockStyle.Fill
                             TabControl1.TabPages.Add(Tab)
                             TabControl1.SelectTab(Tab)
-                            TabControl1.SelectedTab.Text = OURPICKSOFAR.SafeFileName
+                            TabControl1.SelectedTab.Text = ofd.SafeFileName
                             TabControl1.SelectedTab.ImageIndex = 6
                             Me.Text = "JunkPad II - " + TabControl1.SelectedTab.Text
                             ' Counted like every other new tab so the limit checks stay accurate.
                             lblTabs.Text += 1
                             CType(TabControl1.SelectedTab.Controls.Item(0), WebBrowser).ScriptErrorsSuppressed = True
-                            CType(TabControl1.SelectedTab.Controls.Item(0), WebBrowser).Navigate(OURPICKSOFAR.FileName)
+                            CType(TabControl1.SelectedTab.Controls.Item(0), WebBrowser).Navigate(ofd.FileName)
                         End With
                     End If
                 End If

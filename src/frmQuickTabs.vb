@@ -96,7 +96,7 @@ Public Class frmQuickTabs
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btnCloneTab.Click
+    Private Sub btnCloneTab_Click(sender As System.Object, e As System.EventArgs) Handles btnCloneTab.Click
         If frmMain.lblTabs.Text = 0 Then
             MessageBox.Show( _
         "You can't duplicate an non-existant tab!", _
@@ -270,7 +270,7 @@ Public Class frmQuickTabs
 
     End Sub
 
-    Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
+    Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
         Me.Close()
     End Sub
 

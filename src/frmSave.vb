@@ -18,7 +18,7 @@ Public Class frmSave
     ''' The action depends on the flags and the combo box text. If neither combo item matches,
     ''' nothing happens.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
+    Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
         ' Both flags at "0" means an ordinary save, which keeps the tab open and updates its title
         ' and state.
         If lblFromSaveChanges.Text = 0 And lblFromOpen.Text = 0 Then

@@ -1,5 +1,5 @@
 Public Class frmSearch
-    Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+    Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         ' This window stays open while tabs are closed or changed, so each button checks the tab.
         If frmMain.lblTabs.Text = 0 OrElse TypeOf frmMain.TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
             MessageBox.Show("Searching text is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)

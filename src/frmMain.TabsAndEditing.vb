@@ -34,7 +34,7 @@ Partial Public Class frmMain
         ' Only the first argument is used; any others are ignored.
         If My.Application.CommandLineArgs.Count > 0 Then
 
-            openedfile = My.Application.CommandLineArgs(0).ToString()
+            openedfile = My.Application.CommandLineArgs(0)
             ' The extension decides, in any letter case: "NOTES.RTF" opens as rich text.
             If LCase(openedfile).EndsWith(".dild") Or LCase(openedfile).EndsWith(".rtf") Then
                 ' LoadFile with only a path reads the file as RTF and throws if the content is not
@@ -48,7 +48,7 @@ Partial Public Class frmMain
 
 
             ' The tab title becomes the full path as given, not just the file name.
-            TabControl1.SelectedTab.Text = My.Application.CommandLineArgs(0).ToString()
+            TabControl1.SelectedTab.Text = My.Application.CommandLineArgs(0)
             Me.Text = "JunkPad II - " & TabControl1.SelectedTab.Text
 
             ' TextLength counts the plain-text characters, not the RTF markup.
@@ -121,12 +121,11 @@ Partial Public Class frmMain
 
     Private Sub TabControl1_DoubleClick(sender As Object, e As System.EventArgs) Handles TabControl1.DoubleClick
         Try
-            ' Controls("txtBoxName") looks only at direct children of frmQuickTabs. The Catch also
-            ' covers SelectedTab being Nothing when no tab is open.
-            CType(frmQuickTabs.Controls("txtBoxName"), TextBox).Text = TabControl1.SelectedTab.Text
+            ' The Catch covers SelectedTab being Nothing when no tab is open.
+            frmQuickTabs.txtBoxName.Text = TabControl1.SelectedTab.Text
             frmQuickTabs.ShowDialog()
             ' The name is read back whatever way the dialog was closed.
-            TabControl1.SelectedTab.Text = CType(frmQuickTabs.Controls("txtBoxName"), TextBox).Text
+            TabControl1.SelectedTab.Text = frmQuickTabs.txtBoxName.Text
             Me.Text = "JunkPad II - " & TabControl1.SelectedTab.Text
         Catch ex As Exception
             MessageBox.Show("No tabs to rename.", "JunkPad", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -8,7 +8,7 @@ Public Class frmSearch
         Dim strFind As String = txtFind.Text
         ' InStr returns a 1-based position, or 0 when the text is absent, so a nonzero value means
         ' found. Letter case counts only with Match Case ticked.
-        Dim intPosition As String = InStr(1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind, If(chkMatchCase.Checked, CompareMethod.Binary, CompareMethod.Text))
+        Dim intPosition As Integer = InStr(1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind, If(chkMatchCase.Checked, CompareMethod.Binary, CompareMethod.Text))
 
         If strFind = String.Empty Then
             Exit Sub
@@ -30,7 +30,7 @@ Public Class frmSearch
             Exit Sub
         End If
         Dim strFind As String = txtFind1.Text
-        Dim intPosition As String = InStr(1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind, If(chkMatchCase.Checked, CompareMethod.Binary, CompareMethod.Text))
+        Dim intPosition As Integer = InStr(1, CType(frmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Text, strFind, If(chkMatchCase.Checked, CompareMethod.Binary, CompareMethod.Text))
         Dim strReplace As String = txtReplace.Text
 
         If strFind = String.Empty Then

@@ -29,7 +29,7 @@ Partial Public Class frmMain
         Me.Text = "JunkPad II - " & TabControl1.SelectedTab.Text
         TabControl1.SelectedTab.ImageIndex = 0
 
-        Dim txtpreview As String
+        Dim chars As String
 
         ' Only the first argument is used; any others are ignored.
         If My.Application.CommandLineArgs.Count > 0 Then
@@ -52,39 +52,39 @@ Partial Public Class frmMain
             Me.Text = "JunkPad II - " & TabControl1.SelectedTab.Text
 
             ' TextLength counts the plain-text characters, not the RTF markup.
-            txtpreview = CStr(CType(TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength)
-            lblCharCount.Text = "Characters: " & txtpreview
+            chars = CStr(CType(TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength)
+            lblCharCount.Text = "Characters: " & chars
             ' Loading the file sets Modified, so it is cleared here to show the tab as unchanged.
             CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
             TabControl1.SelectedTab.ImageIndex = 5
             '-----------------------------------------------------
             Try
                 'counts the number of words
-                txtpreview = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text
+                chars = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text
                 ' VB LTrim and RTrim remove spaces only, which matches the single-space test
                 ' below.
-                txtpreview = LTrim(txtpreview)
-                txtpreview = RTrim(txtpreview)
-                Dim count As Integer
+                chars = LTrim(chars)
+                chars = RTrim(chars)
+                Dim i As Integer
                 Dim length As Integer
-                length = txtpreview.Length
-                count = 0
+                length = chars.Length
+                i = 0
                 Dim WordCount As Integer = 0
                 ' Only the space character separates words; tabs and line breaks do not. For
                 ' example, "a  b c" has two runs of spaces, giving 3 words, while "a" + newline +
                 ' "b" counts as 1.
-                While count < length
-                    If txtpreview(count) = " " Then
+                While i < length
+                    If chars(i) = " " Then
                         WordCount = WordCount + 1
-                        count = count + 1
+                        i = i + 1
                         ' This inner loop never runs past the end because RTrim removed trailing
                         ' spaces, so every run of spaces is followed by a non-space character.
                         ' Dropping the RTrim would let a trailing space index past the string.
-                        While txtpreview(count) = " "
-                            count = count + 1
+                        While chars(i) = " "
+                            i = i + 1
                         End While
                     Else
-                        count = count + 1
+                        i = i + 1
                     End If
                 End While
                 ' The final +1 counts the word after the last space run. Empty or all-space text
@@ -555,32 +555,32 @@ Partial Public Class frmMain
             If TypeOf TabControl1.SelectedTab.Controls(0) Is WebBrowser Then
 
             ElseIf TypeOf TabControl1.SelectedTab.Controls(0) Is RichTextBox Then
-                Dim strSTR As String
-                strSTR = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength
-                lblCharCount.Text = "Characters: " & strSTR
+                Dim chars As String
+                chars = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength
+                lblCharCount.Text = "Characters: " & chars
 
                 '-----------------------------------------------------
                 'counts the number of words
                 Try
-                    strSTR = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text
-                    strSTR = LTrim(strSTR)
-                    strSTR = RTrim(strSTR)
-                    Dim count As Integer
+                    chars = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text
+                    chars = LTrim(chars)
+                    chars = RTrim(chars)
+                    Dim i As Integer
                     Dim length As Integer
-                    length = strSTR.Length
-                    count = 0
+                    length = chars.Length
+                    i = 0
                     Dim WordCount As Integer = 0
-                    While count < length
+                    While i < length
                         ' This is the same counting rule as at load: space runs plus one, relying
                         ' on the RTrim above.
-                        If strSTR(count) = " " Then
+                        If chars(i) = " " Then
                             WordCount = WordCount + 1
-                            count = count + 1
-                            While strSTR(count) = " "
-                                count = count + 1
+                            i = i + 1
+                            While chars(i) = " "
+                                i = i + 1
                             End While
                         Else
-                            count = count + 1
+                            i = i + 1
                         End If
                     End While
                     WordCount = WordCount + 1

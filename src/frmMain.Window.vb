@@ -83,29 +83,29 @@ Partial Public Class frmMain
                 CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Modified = False
                 TabControl1.SelectedTab.ImageIndex = 0
             End If
-            Dim Count As String = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength   'count characters
-            lblCharCount.Text = "Characters: " & Count
+            Dim chars As String = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength   'count characters
+            lblCharCount.Text = "Characters: " & chars
             ' A failure while counting words leaves the previous word count shown.
             Try
-                Count = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text
+                chars = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text
                 Dim WrdCount As Integer
                 Dim i As Integer
-                Dim mcount As Integer
+                Dim length As Integer
                 ' LTrim and RTrim strip only spaces, and only spaces count as separators. "one
                 ' two three" gives 2 runs plus 1, three words, but tabs and line breaks do not
                 ' split words.
-                Count = LTrim(Count)
-                Count = RTrim(Count)
-                mcount = Count.Length
+                chars = LTrim(chars)
+                chars = RTrim(chars)
+                length = chars.Length
                 i = 0
                 WrdCount = 0
-                While i < mcount
-                    If Count.Chars(i) = " " Then
+                While i < length
+                    If chars.Chars(i) = " " Then
                         WrdCount = WrdCount + 1
                         i = i + 1
                         ' RTrim leaves no trailing space, so every run of spaces ends before
-                        ' mcount and this index stays in range.
-                        While Count.Chars(i) = " "
+                        ' length and this index stays in range.
+                        While chars.Chars(i) = " "
                             i = i + 1
                         End While
                     Else
@@ -114,7 +114,7 @@ Partial Public Class frmMain
                 End While
                 ' The word count is separators plus one for any non-empty text, and empty text
                 ' stays at 0.
-                If mcount > 0 Then WrdCount = WrdCount + 1
+                If length > 0 Then WrdCount = WrdCount + 1
                 lblWords.Text = "Words: " & WrdCount        'count words
             Catch ex As Exception
             End Try

@@ -94,20 +94,20 @@ Public Class frmOpen
                     chars = LTrim(chars)
                     chars = RTrim(chars)
                     Dim length As Integer = chars.Length
-                    Dim rBase As Integer = 0
+                    Dim i As Integer = 0
                     Dim wordCount As Integer = 0
-                    While rBase < length
-                        If chars.Chars(rBase) = " " Then
+                    While i < length
+                        If chars.Chars(i) = " " Then
                             wordCount = wordCount + 1
-                            rBase = rBase + 1
+                            i = i + 1
                             ' RTrim above guarantees the text never ends in a space. A space run
                             ' is therefore always followed by another character, and this index
                             ' stays inside the string.
-                            While chars.Chars(rBase) = " "
-                                rBase = rBase + 1
+                            While chars.Chars(i) = " "
+                                i = i + 1
                             End While
                         Else
-                            rBase = rBase + 1
+                            i = i + 1
                         End If
                     End While
                     ' The last word has no space run after it, so it is added here.
@@ -222,17 +222,17 @@ Public Class frmOpen
                         chars = LTrim(chars)
                         chars = RTrim(chars)
                         Dim length As Integer = chars.Length
-                        Dim rBase As Integer = 0
+                        Dim i As Integer = 0
                         Dim wordCount As Integer = 0
-                        While rBase < length
-                            If chars.Chars(rBase) = " " Then
+                        While i < length
+                            If chars.Chars(i) = " " Then
                                 wordCount = wordCount + 1
-                                rBase = rBase + 1
-                                While chars.Chars(rBase) = " "
-                                    rBase = rBase + 1
+                                i = i + 1
+                                While chars.Chars(i) = " "
+                                    i = i + 1
                                 End While
                             Else
-                                rBase = rBase + 1
+                                i = i + 1
                             End If
                         End While
                         wordCount = wordCount + 1
@@ -340,17 +340,17 @@ Public Class frmOpen
                         chars = LTrim(chars)
                         chars = RTrim(chars)
                         Dim length As Integer = chars.Length
-                        Dim rBase As Integer = 0
+                        Dim i As Integer = 0
                         Dim wordCount As Integer = 0
-                        While rBase < length
-                            If chars.Chars(rBase) = " " Then
+                        While i < length
+                            If chars.Chars(i) = " " Then
                                 wordCount = wordCount + 1
-                                rBase = rBase + 1
-                                While chars.Chars(rBase) = " "
-                                    rBase = rBase + 1
+                                i = i + 1
+                                While chars.Chars(i) = " "
+                                    i = i + 1
                                 End While
                             Else
-                                rBase = rBase + 1
+                                i = i + 1
                             End If
                         End While
                         wordCount = wordCount + 1
@@ -431,17 +431,17 @@ Public Class frmOpen
                         chars = LTrim(chars)
                         chars = RTrim(chars)
                         Dim length As Integer = chars.Length
-                        Dim rBase As Integer = 0
+                        Dim i As Integer = 0
                         Dim wordCount As Integer = 0
-                        While rBase < length
-                            If chars.Chars(rBase) = " " Then
+                        While i < length
+                            If chars.Chars(i) = " " Then
                                 wordCount = wordCount + 1
-                                rBase = rBase + 1
-                                While chars.Chars(rBase) = " "
-                                    rBase = rBase + 1
+                                i = i + 1
+                                While chars.Chars(i) = " "
+                                    i = i + 1
                                 End While
                             Else
-                                rBase = rBase + 1
+                                i = i + 1
                             End If
                         End While
                         wordCount = wordCount + 1
@@ -520,17 +520,17 @@ Public Class frmOpen
                         chars = LTrim(chars)
                         chars = RTrim(chars)
                         Dim length As Integer = chars.Length
-                        Dim rBase As Integer = 0
+                        Dim i As Integer = 0
                         Dim wordCount As Integer = 0
-                        While rBase < length
-                            If chars.Chars(rBase) = " " Then
+                        While i < length
+                            If chars.Chars(i) = " " Then
                                 wordCount = wordCount + 1
-                                rBase = rBase + 1
-                                While chars.Chars(rBase) = " "
-                                    rBase = rBase + 1
+                                i = i + 1
+                                While chars.Chars(i) = " "
+                                    i = i + 1
                                 End While
                             Else
-                                rBase = rBase + 1
+                                i = i + 1
                             End If
                         End While
                         wordCount = wordCount + 1
@@ -610,17 +610,17 @@ Public Class frmOpen
                                 chars = LTrim(chars)
                                 chars = RTrim(chars)
                                 Dim length As Integer = chars.Length
-                                Dim rBase As Integer = 0
+                                Dim i As Integer = 0
                                 Dim wordCount As Integer = 0
-                                While rBase < length
-                                    If chars.Chars(rBase) = " " Then
+                                While i < length
+                                    If chars.Chars(i) = " " Then
                                         wordCount = wordCount + 1
-                                        rBase = rBase + 1
-                                        While chars.Chars(rBase) = " "
-                                            rBase = rBase + 1
+                                        i = i + 1
+                                        While chars.Chars(i) = " "
+                                            i = i + 1
                                         End While
                                     Else
-                                        rBase = rBase + 1
+                                        i = i + 1
                                     End If
                                 End While
                                 wordCount = wordCount + 1
@@ -689,17 +689,17 @@ Public Class frmOpen
                                 chars = LTrim(chars)
                                 chars = RTrim(chars)
                                 Dim length As Integer = chars.Length
-                                Dim rBase As Integer = 0
+                                Dim i As Integer = 0
                                 Dim wordCount As Integer = 0
-                                While rBase < length
-                                    If chars.Chars(rBase) = " " Then
+                                While i < length
+                                    If chars.Chars(i) = " " Then
                                         wordCount = wordCount + 1
-                                        rBase = rBase + 1
-                                        While chars.Chars(rBase) = " "
-                                            rBase = rBase + 1
+                                        i = i + 1
+                                        While chars.Chars(i) = " "
+                                            i = i + 1
                                         End While
                                     Else
-                                        rBase = rBase + 1
+                                        i = i + 1
                                     End If
                                 End While
                                 wordCount = wordCount + 1
@@ -763,17 +763,17 @@ Public Class frmOpen
                         chars = LTrim(chars)
                         chars = RTrim(chars)
                         Dim length As Integer = chars.Length
-                        Dim rBase As Integer = 0
+                        Dim i As Integer = 0
                         Dim wordCount As Integer = 0
-                        While rBase < length
-                            If chars.Chars(rBase) = " " Then
+                        While i < length
+                            If chars.Chars(i) = " " Then
                                 wordCount = wordCount + 1
-                                rBase = rBase + 1
-                                While chars.Chars(rBase) = " "
-                                    rBase = rBase + 1
+                                i = i + 1
+                                While chars.Chars(i) = " "
+                                    i = i + 1
                                 End While
                             Else
-                                rBase = rBase + 1
+                                i = i + 1
                             End If
                         End While
                         wordCount = wordCount + 1
@@ -861,17 +861,17 @@ Public Class frmOpen
                     chars = LTrim(chars)
                     chars = RTrim(chars)
                     Dim length As Integer = chars.Length
-                    Dim rBase As Integer = 0
+                    Dim i As Integer = 0
                     Dim wordCount As Integer = 0
-                    While rBase < length
-                        If chars.Chars(rBase) = " " Then
+                    While i < length
+                        If chars.Chars(i) = " " Then
                             wordCount = wordCount + 1
-                            rBase = rBase + 1
-                            While chars.Chars(rBase) = " "
-                                rBase = rBase + 1
+                            i = i + 1
+                            While chars.Chars(i) = " "
+                                i = i + 1
                             End While
                         Else
-                            rBase = rBase + 1
+                            i = i + 1
                         End If
                     End While
                     wordCount = wordCount + 1
@@ -946,17 +946,17 @@ Public Class frmOpen
                     chars = LTrim(chars)
                     chars = RTrim(chars)
                     Dim length As Integer = chars.Length
-                    Dim rBase As Integer = 0
+                    Dim i As Integer = 0
                     Dim wordCount As Integer = 0
-                    While rBase < length
-                        If chars.Chars(rBase) = " " Then
+                    While i < length
+                        If chars.Chars(i) = " " Then
                             wordCount = wordCount + 1
-                            rBase = rBase + 1
-                            While chars.Chars(rBase) = " "
-                                rBase = rBase + 1
+                            i = i + 1
+                            While chars.Chars(i) = " "
+                                i = i + 1
                             End While
                         Else
-                            rBase = rBase + 1
+                            i = i + 1
                         End If
                     End While
                     wordCount = wordCount + 1

@@ -97,13 +97,13 @@ Partial Public Class frmMain
         End If
 
         Try
-            Dim img As OpenFileDialog = New OpenFileDialog()
-            img.DefaultExt = "*.jpeg; *.jpg"
-            img.Filter = "Picture Files | *.jpg; *.png; *.gif; *.bmp |All files (*.*)|*.*"
-            If img.ShowDialog() = System.Windows.Forms.DialogResult.OK And img.FileName.Length > 0 Then
+            Dim ofd As OpenFileDialog = New OpenFileDialog()
+            ofd.DefaultExt = "*.jpeg; *.jpg"
+            ofd.Filter = "Picture Files | *.jpg; *.png; *.gif; *.bmp |All files (*.*)|*.*"
+            If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK And ofd.FileName.Length > 0 Then
                 ' Image.FromFile throws OutOfMemoryException for a file that is not a valid image
                 ' format. The first Catch turns that into the invalid image message.
-                Dim Photo As Drawing.Image = Drawing.Image.FromFile(img.FileName)
+                Dim Photo As Drawing.Image = Drawing.Image.FromFile(ofd.FileName)
                 Dim backupData As IDataObject = Clipboard.GetDataObject
                 Clipboard.SetImage(Photo)
                 CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Paste()
@@ -305,10 +305,10 @@ Partial Public Class frmMain
             Exit Sub
         Else
             If TypeOf TabControl1.SelectedTab.Controls.Item(0) Is RichTextBox Then
-                Dim filePath = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+                Dim folderPath = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
                 Dim path As String
 
-                path = filePath + "\preview.html"
+                path = folderPath + "\preview.html"
                 MsgBox(path)
 
                 If Not System.IO.File.Exists(path) Then
@@ -344,7 +344,7 @@ Partial Public Class frmMain
                     ' Stops script error dialogs from the previewed page from interrupting the
                     ' editor.
                     CType(TabControl1.SelectedTab.Controls.Item(0), WebBrowser).ScriptErrorsSuppressed = True
-                    CType(TabControl1.SelectedTab.Controls.Item(0), WebBrowser).Navigate("file:///" + filePath + "\preview.html")
+                    CType(TabControl1.SelectedTab.Controls.Item(0), WebBrowser).Navigate("file:///" + folderPath + "\preview.html")
 
                     Me.Text = "JunkPad II - " + TabControl1.SelectedTab.Text
                     TabControl1.SelectedTab.ImageIndex = 6

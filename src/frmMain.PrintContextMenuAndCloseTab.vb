@@ -221,9 +221,9 @@ Partial Public Class frmMain
                     ' GetFullPath resolves the relative name against the current working
                     ' directory, not the program folder, so this only finds the preview file if
                     ' the directory hasn't changed since it was written.
-                    Dim uri As String = Path.GetFullPath(".\preview.html")
-                    If File.Exists(uri) = True Then
-                        File.Delete(uri)
+                    Dim previewPath As String = Path.GetFullPath(".\preview.html")
+                    If File.Exists(previewPath) = True Then
+                        File.Delete(previewPath)
                     End If
                     If lblTabs.Text = 0 Then
                         Me.Text = "JunkPad II - Empty"

@@ -4,13 +4,13 @@ Partial Public Class frmMain
 
     Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         BindCombo()
-        Dim startupTab As New RichTextBox
+        Dim startupBox As New RichTextBox
         Dim tp As New TabPage
 
-        tp.Controls.Add(startupTab)
-        startupTab.Dock = DockStyle.Fill
-        startupTab.BorderStyle = BorderStyle.None
-        startupTab.ContextMenuStrip = cmsMain
+        tp.Controls.Add(startupBox)
+        startupBox.Dock = DockStyle.Fill
+        startupBox.BorderStyle = BorderStyle.None
+        startupBox.ContextMenuStrip = cmsMain
 
 
         ' lblTabs holds the open tab count as text. The + turns it into a number by implicit

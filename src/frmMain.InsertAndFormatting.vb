@@ -287,10 +287,10 @@ Partial Public Class frmMain
         If TypeOf TabControl1.SelectedTab.Controls.Item(0) Is WebBrowser Then
             MessageBox.Show("Changing font colour is not available.", "JunkPad II", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            ' The dialog starts at the current colour. Its result is not checked, but on Cancel
-            ' Color keeps this value, so the reassignment below leaves the colour as it was.
+            ' The dialog starts at the current colour. Cancel leaves the colour as it was (Mono's
+            ' dialog keeps a clicked colour in Color even when cancelled).
             dlgColour.Color = CType(TabControl1.SelectedTab.Controls.Item(0), System.Windows.Forms.RichTextBox).SelectionColor
-            dlgColour.ShowDialog()
+            If dlgColour.ShowDialog() <> DialogResult.OK Then Exit Sub
             CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).SelectionColor = dlgColour.Color
         End If
     End Sub

@@ -135,9 +135,9 @@ Partial Public Class frmMain
         'Delete - cut text without putting it into the clipboard
         If TypeOf TabControl1.SelectedTab.Controls.Item(0) Is RichTextBox Then
             Dim RTB As RichTextBox = TabControl1.SelectedTab.Controls.Item(0)
-            ' Replacing the selected RTF with an empty string removes the selection and leaves the
-            ' undo history to the control.
-            RTB.SelectedRtf = ""
+            ' Replacing the selected text with an empty string removes the selection and leaves the
+            ' undo history to the control. (Mono's SelectedRtf = "" throws when all the text is selected.)
+            RTB.SelectedText = ""
         End If
     End Sub
 

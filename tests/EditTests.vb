@@ -39,6 +39,8 @@ Public Class EditTests
                 Assert.Equal("one", Box(main).Text.TrimEnd(vbLf))
                 main.SelectAllToolStripMenuItem.PerformClick()
                 Assert.Equal(Box(main).TextLength, Box(main).SelectionLength)
+                main.DeleteToolStripMenuItem.PerformClick()
+                Assert.Equal("", Box(main).Text)
             End Sub)
     End Sub
 
@@ -190,6 +192,10 @@ Public Class EditTests
                 Expect(Sub(f) f.DialogResult = DialogResult.Cancel)
                 MouseUp(main.btnHighLight, MouseButtons.Left)
                 Assert.Equal(Color.Yellow.ToArgb(), Box(main).SelectionBackColor.ToArgb())
+                ' Cancel after another colour was clicked keeps the text colour.
+                PickColour(Color.Green, "cancelButton")
+                main.btnFontColor.PerformClick()
+                Assert.Equal(Color.Red.ToArgb(), Box(main).SelectionColor.ToArgb())
             End Sub)
     End Sub
 

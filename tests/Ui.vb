@@ -89,12 +89,12 @@ Friend Module Ui
                End Sub)
     End Sub
 
-    ''' <summary>A colour dialog given a colour and accepted.</summary>
-    Friend Sub PickColour(colour As Drawing.Color)
+    ''' <summary>A colour dialog given a colour and closed with a button, OK unless named.</summary>
+    Friend Sub PickColour(colour As Drawing.Color, Optional button As String = "okButton")
         Expect(Sub(f)
                    Dim d As Object = Field(f, "owner")
                    CType(Field(d, "selectedColorPanel"), Panel).BackColor = colour
-                   CType(Field(d, "okButton"), Button).PerformClick()
+                   CType(Field(d, button), Button).PerformClick()
                End Sub)
     End Sub
 
